@@ -16,6 +16,12 @@ Public Class MZ32_Bootloader
     Private Const EOT As Integer = 4
     Private Const DLE As Integer = &H10
 
+    Private Const MZ32_GET_VERSION As Byte = READ_BOOT_INFO
+    Private Const MZ32_ERASE_FLASH As Byte = ERASE_FLASH
+    Private Const MZ32_WRITE_FLASH As Byte = PROGRAM_FLASH
+    Private Const MZ32_VERIFY_FLASH As Byte = READ_CRC
+    Private Const MZ32_CHK_MCLR As Byte = JMP_TO_APP
+
     Private Buff(1000) As Byte
     ''' <summary>
     ''' TxPacket holds the escaped frame. Escaping can double the length of Buff's content, plus the

@@ -3,6 +3,22 @@
 ''' and connection state.
 ''' </summary>
 Public Class apgw
+    ' GPRS states that parameter 3 reports, numbered 0 to 12 in this order.
+    Private Enum States
+        powerOff
+        powerOn
+        confirmedOn
+        syncingRate
+        talkyTalky
+        checkingSig
+        checkSigResp
+        initConn
+        notReadySoWait
+        checkReadyResp
+        openingConn
+        checkConn
+        Bedded
+    End Enum
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.

@@ -10,6 +10,7 @@ Module utility_functions
     Public Const PROGRAM_FLASH As Integer = 3
     Public Const READ_CRC As Integer = 4
     Public Const JMP_TO_APP As Integer = 5
+    Public Const vbEot As Char = ChrW(4)
     Private numerics As String = "01234567890.+-"
 
     Private crc_table As UShort() = New UShort(15) {&H0, &H1021, &H2042, &H3063, &H4084, &H50A5, &H60C6, &H70E7, &H8108, &H9129, &HA14A, &HB16B, &HC18C, &HD1AD, &HE1CE, &HF1EF}

@@ -1,0 +1,3 @@
+Public Class ManualZero
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Manual_Cal
+
+End Class

@@ -1,0 +1,3 @@
+Public Class XL1or2
+
+End Class
