@@ -165,7 +165,7 @@ Module utility_functions
     Public Sub SendNotices()
         If CheckForInternetConnection() Then
 
-            Dim d = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + " \FSU_Configs"
+            Dim d = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\FSU_Configs"
             Dim di As New IO.DirectoryInfo(d)
             Dim diArr As IO.FileInfo()
             Try
