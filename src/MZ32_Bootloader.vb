@@ -70,8 +70,8 @@ Public Class MZ32_Bootloader
         'Create a new thread for MZ32 bootloader comms
         ExitThread = False
         threadKilled = True
-        ' The thread starts in the constructor and loops until ExitThread is True. Threads are
-        ' foreground by default, so it keeps the process alive.
+        ' The thread starts in the constructor and loops until ClosePort sets ExitThread. Threads
+        ' are foreground by default, so it keeps the process alive until then.
         cthrd = New Thread(AddressOf commsThread)
         cthrd.Start()
 
@@ -309,7 +309,7 @@ Public Class MZ32_Bootloader
                 Buff(index) = cmd
                 index += 1
 
-                If ((ResetHexFilePtr = True) And (HexManager.ResetHexFilePointer() = False)) Then
+                If ((ResetHexFilePtr = True) AndAlso (HexManager.ResetHexFilePointer() = False)) Then
                     Return False
                 End If
 
@@ -427,7 +427,12 @@ Public Class MZ32_Bootloader
         Return True
     End Function
 
+    ''' <summary>
+    ''' Ends the comms thread so it no longer reads the port; the port itself stays open.
+    ''' </summary>
     Public Sub ClosePort()
+        ExitThread = True
+        cthrd.Join()
     End Sub
 
     ''' <summary>

@@ -24,6 +24,7 @@ Public Class ManageFirmware
         myNdx = imgNdx
         BugOut = False
         KeepAwake = False
+        Me.DialogResult = Windows.Forms.DialogResult.None
         pbUpdate.Visible = False
         pbupdateover.Visible = False
         pbupdateover.BringToFront()
@@ -227,9 +228,9 @@ Public Class ManageFirmware
             KeepAwake = True
             ' "fubar" is non-numeric, so at least one attempt runs; at most three.
             While myIsNumeric(v) = False And n < 3
-                ' fj94 devices outside the melratec family, AirWay2 and MaxOut read the version
-                ' with doGet(2); all others send "<" and then read "v".
-                If ((fj94Micros.Contains(myDevType))) And myDevType.Contains("melratecxl") = False And myDevType <> "AirWay2" And myDevType <> "MaxOut" And (myDevType.Contains("melratec") = False Or myDevType = "saber6m") Then
+                ' fj94 devices outside the melratec family, AirWay, AirWay2 and MaxOut read the
+                ' version with doGet(2); all others send "<" and then read "v".
+                If ((fj94Micros.Contains(myDevType))) And myDevType.Contains("melratecxl") = False And myDevType <> "AirWay" And myDevType <> "AirWay2" And myDevType <> "MaxOut" And (myDevType.Contains("melratec") = False Or myDevType = "saber6m") Then
                     v = bt.doGet(2, 3000)
                 Else
                     bt.SetP("<", "")
@@ -423,12 +424,15 @@ Public Class ManageFirmware
             Else
                 path = lbFirmwares.SelectedItems(0).value
             End If
-            MZ32Upgrade(path)
-        End If
-
-        ' melratec and MaxOut are excluded by name because the substring test matches them inside
-        ' melratecxl and MaxOutDX. Devices not taken here use the byte-level protocol below.
-        If (fj94Micros.Contains(myDevType)) And myDevType <> "melratec" And myDevType <> "MaxOut" Then
+            If MZ32Upgrade(path) Then
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+            Else
+                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            End If
+            ' melratec, AirWay and MaxOut are excluded by name because the substring test matches
+            ' them inside melratecxl, AirWay2 and MaxOutDX. Devices not taken here use the
+            ' byte-level protocol below.
+        ElseIf (fj94Micros.Contains(myDevType)) And myDevType <> "melratec" And myDevType <> "AirWay" And myDevType <> "MaxOut" Then
             Dim path As String
             If ofd.FileName.Contains(".hex") Then
                 path = "whatever"
@@ -475,8 +479,6 @@ Public Class ManageFirmware
                 Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 Exit Sub
             End Try
-            ' Set before sending; the timeout branches below change it to Cancel.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
 
             lFW.Text = lFW.Text & "-> " & fwrdr.ReadLine
             Dim v As String = fwrdr.ReadLine
@@ -562,6 +564,7 @@ Public Class ManageFirmware
                     Application.DoEvents()
                     fwrdr.Close()
                     bt.Flush()
+                    If Me.DialogResult <> Windows.Forms.DialogResult.Cancel Then Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
         End If
@@ -671,17 +674,20 @@ Public Class ManageFirmware
 
         If mz32.VerStr <> "1.4" Then
             MsgBox("Error connecting to the update service", MsgBoxStyle.Exclamation, "Error")
+            mz32.ClosePort()
             Return False
         End If
 
         If mz32.LoadHexFile(myPath) = False Then
             MsgBox("Hmm, that firmware file looks odd!", MsgBoxStyle.Exclamation, "Error")
+            mz32.ClosePort()
             Return False
         End If
 
         mz32.SendCommand(2, 3, 5000)
-        ' GetProgress is read on a 0 to 100 scale; each wait loop ends only at 100.
-        While mz32.GetProgress(0, 100) < 100
+        ' The erase wait ends at the erase reply or when its retries are used up (GetProgress 0);
+        ' the write wait ends when GetProgress, on a 0 to 100 scale, reaches 100.
+        While mz32.flashErased = False And mz32.GetProgress(0, 100) > 0
             Wait(100)
         End While
         Wait(100)
@@ -696,6 +702,8 @@ Public Class ManageFirmware
         MsgBox("!!Woo bloody hoo!!", MsgBoxStyle.Information, "lalala")
 
         mz32.SendCommand(5, 1, 500)
+        Wait(100)
+        mz32.ClosePort()
         Return True
     End Function
     Public Function fjUpgrade(ByRef fwPath As String) As Boolean
