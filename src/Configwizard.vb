@@ -793,7 +793,7 @@ Public Class ConfigWizard
                 Dim sp1 As Integer = bt.getNumericP("o1") : Rtb1.AppendText(".") : Wait(300)
                 Dim sp2 As Integer = bt.getNumericP("o2") : Rtb1.AppendText(".") : Wait(300)
                 Dim gain1 As Integer : Dim gain2 As Integer : Dim zero1 As Integer : Dim zero2 As Integer
-                sp2 = bt.getNumericP("o3") : Rtb1.AppendText(".") : Wait(300)
+                bt.getNumericP("o3") : Rtb1.AppendText(".") : Wait(300)
                 gain1 = bt.getNumericP("c1") : Rtb1.AppendText(".") : Wait(300)
                 gain2 = bt.getNumericP("c2") : Rtb1.AppendText(".") : Wait(300)
                 zero1 = bt.getNumericP("z1") : Rtb1.AppendText(".") : Wait(300)
@@ -919,20 +919,6 @@ Public Class ConfigWizard
                     ' A size of 0.1 or less, in tenths of a ton, counts as disabled. Only an entry
                     ' of 0.01 t or less skips the aux calibration checks.
                     If size <= 0.1 Then 'Auxhoist disabled'
-                        If hType2 = 6 Then
-                            greentext("----Checking HoistNet Settings-----")
-                            problemsFound = False
-                            If Not (validBTAddr(src2)) Then
-                                redtext("This logger is configured to get it's aux hoist load from a HoistNet source, but no valid device is selected!" & vbCrLf & "You should unbind and rebind from the load tab.")
-                            Else
-                                src2 = src2.ToUpper
-                                Dim foundIt As Boolean = False
-                                For i = 0 To bt.radios.Count - 1
-                                    If bt.radios.Item(i).toupper.Contains(src2) Then foundIt = True
-                                Next
-                                If Not foundIt Then redtext("This logger is configured to get it's aux hoist from a HoistNet source, but that hoistnet source is not reachable at this point in time!" & vbCrLf & "This may not be  a problem if you know that the source device is powered off.")
-                            End If
-                        End If
                     Else 'Auxhoist capacity is <> 0'
                         If gain2 = 1 Or zero2 = 0 Then
                             redtext("This logger has no calibration for its aux hoist input")
@@ -972,6 +958,19 @@ Public Class ConfigWizard
                         redtext("Both the main and aux loads are set to come from the same hoistnet device. This will not work.")
                     End If
 
+                ElseIf hType2 = 6 Then
+                    greentext("----Checking HoistNet Settings-----")
+                    problemsFound = False
+                    If Not (validBTAddr(src2)) Then
+                        redtext("This logger is configured to get it's aux hoist load from a HoistNet source, but no valid device is selected!" & vbCrLf & "You should unbind and rebind from the load tab.")
+                    Else
+                        src2 = src2.ToUpper
+                        Dim foundIt As Boolean = False
+                        For i = 0 To bt.radios.Count - 1
+                            If bt.radios.Item(i).toupper.Contains(src2) Then foundIt = True
+                        Next
+                        If Not foundIt Then redtext("This logger is configured to get it's aux hoist from a HoistNet source, but that hoistnet source is not reachable at this point in time!" & vbCrLf & "This may not be  a problem if you know that the source device is powered off.")
+                    End If
                 End If
                 If problemsFound = False Then
                     greentext("No problems detected")

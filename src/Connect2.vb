@@ -1037,8 +1037,8 @@ Public Class Connect2
             bt.LookupName(i)
             s = bt.radios(i)
             If s.Length < 20 Then ' it's bluerasdec and not a real name
-                ' The item text is the address, the icon is 0, and no Tag is set.
-                lvDevices.Items.Add(utility_functions.GetBTAddress(s)).ImageIndex = 0
+                ' The item text is the address and the icon is 0; Tag keeps the address as below.
+                lvDevices.Items.Add(utility_functions.GetBTAddress(s), 0).Tag = utility_functions.GetBTAddress(s)
             Else
                 t = utility_functions.GetBTName(s)
                 ' DoManageFirmware reads foundSentinel to refuse firmware work while an APGW or

@@ -117,7 +117,7 @@ Public Class PickJackController
             End If
 
         End If
-        Me.Close()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub CANCELBUTTON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CANCELBUTTON.Click

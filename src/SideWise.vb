@@ -153,8 +153,8 @@ Public Class SideWise
         End Try
         configFile.WriteLine("ID:" & tb_Equipment_ID.Text)
         configFile.WriteLine("FW:" & tb_FW.Text)
-        configFile.WriteLine("nsZero:" & udNS.Value)
-        configFile.WriteLine("ewZero:" & udEW.Value)
+        configFile.WriteLine("nsZero:" & nsZero)
+        configFile.WriteLine("ewZero:" & ewZero)
         configFile.WriteLine("nsLimit:" & nsLimit / 10.0F)
         configFile.WriteLine("ewLimit:" & ewLimit / 10.0F)
         configFile.WriteLine("Filter:" & tbSensitivity.Value)

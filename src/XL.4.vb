@@ -40,7 +40,8 @@ Partial Public Class XL
                         tb_h1_load.BackColor = Color.White
                     End If
                 Else
-                    tb_h1_ol.Text = bt.GetP("o1", 1500)
+                    mystr = bt.GetP("o1", 1500)
+                    If myIsNumeric(mystr) Then tb_h1_ol.Text = CDbl(mystr) / 10.0
                 End If
                 If rb_h1_Remote.Checked Then
                     mystr = bt.GetP(",1", 1500)
@@ -93,7 +94,8 @@ Partial Public Class XL
                         tb_h2_load.BackColor = Color.White
                     End If
                 Else
-                    tb_h2_ol.Text = bt.GetP("o2", 1500)
+                    mystr = bt.GetP("o2", 1500)
+                    If myIsNumeric(mystr) Then tb_h2_ol.Text = CDbl(mystr) / 10.0
                 End If
             End If
             mystr = bt.GetP("r2", 1500)
@@ -396,13 +398,13 @@ Partial Public Class XL
         If My.Computer.Keyboard.ShiftKeyDown Then
             updateTimer.Enabled = False
             ManualZero.tbMan_Zero.Text = bt.GetP("z1", 1500)
+            updateTimer.Enabled = True
             If ManualZero.ShowDialog = DialogResult.OK Then
                 If myIsNumeric(ManualZero.tbMan_Zero.Text) Then
                     add2ul("Z1", ManualZero.tbMan_Zero.Text)
                     z1 = CInt(ManualZero.tbMan_Zero.Text)
                 End If
             End If
-            updateTimer.Enabled = True
         Else
             Wait(100)
             ' Z1 is written as 0 before r1 is sampled, and afterwards it receives the averaged raw
@@ -418,13 +420,13 @@ Partial Public Class XL
         If My.Computer.Keyboard.ShiftKeyDown Then
             updateTimer.Enabled = False
             ManualZero.tbMan_Zero.Text = bt.GetP("z2", 1500)
+            updateTimer.Enabled = True
             If ManualZero.ShowDialog = DialogResult.OK Then
                 If myIsNumeric(ManualZero.tbMan_Zero.Text) Then
                     add2ul("Z2", ManualZero.tbMan_Zero.Text)
                     z2 = CInt(ManualZero.tbMan_Zero.Text)
                 End If
             End If
-            updateTimer.Enabled = True
         Else
             Wait(100)
             bt.SetP("Z2", "0")
@@ -455,6 +457,7 @@ Partial Public Class XL
             If load > 30000 Then
                 Me.TopLevelControl.Cursor = Cursors.Default
                 Microsoft.VisualBasic.MsgBox("Either this is the worlds biggest crane or you mistyped the load on the hook!", MsgBoxStyle.Exclamation)
+                updateTimer.Enabled = True
                 Return False
             End If
             If load < 0 Then
@@ -464,6 +467,7 @@ Partial Public Class XL
             If lz < 2 Then
                 Me.TopLevelControl.Cursor = Cursors.Default
                 Microsoft.VisualBasic.MsgBox(mystr & " is too small a load to do a clalibration with, you really should be lifting 80% of the rated load of the crane.")
+                updateTimer.Enabled = True
                 Return False
             End If
             bt.KeepAlive()
@@ -540,13 +544,13 @@ Partial Public Class XL
         If My.Computer.Keyboard.ShiftKeyDown Then
             updateTimer.Enabled = False
             Manual_Cal.tbMan_Cal.Text = bt.GetP("c2", 1500)
+            updateTimer.Enabled = True
             If Manual_Cal.ShowDialog = DialogResult.OK Then
                 If myIsNumeric(Manual_Cal.tbMan_Cal.Text) Then
                     add2ul("C2", Manual_Cal.tbMan_Cal.Text)
                     c2 = CInt(Manual_Cal.tbMan_Cal.Text)
                 End If
             End If
-            updateTimer.Enabled = True
         Else
             doCal(2)
         End If
@@ -558,13 +562,13 @@ Partial Public Class XL
         If My.Computer.Keyboard.ShiftKeyDown Then
             updateTimer.Enabled = False
             Manual_Cal.tbMan_Cal.Text = bt.GetP("c1", 1500)
+            updateTimer.Enabled = True
             If Manual_Cal.ShowDialog = DialogResult.OK Then
                 If myIsNumeric(Manual_Cal.tbMan_Cal.Text) Then
                     add2ul("C1", Manual_Cal.tbMan_Cal.Text)
                     c1 = CInt(Manual_Cal.tbMan_Cal.Text)
                 End If
             End If
-            updateTimer.Enabled = True
         Else
             doCal(1)
         End If

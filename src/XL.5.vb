@@ -560,6 +560,7 @@ Partial Public Class XL
             ' populate our variables:
             cal = 13668 / aa
 
+            updateTimer.Enabled = True
             'add to update list (so we can update with melratecXL now)
             add2ul("Z" & chan.ToString, "4500")   ' was "setp("Z" & chan & ",4500")     
             add2ul("C" & chan.ToString, cal.ToString) ' was "setp("C" & chan & "," & z1.ToString) 
@@ -572,11 +573,10 @@ Partial Public Class XL
                 c1 = cal
             Else
                 auxChan = 3
-                z1 = 4500
+                z2 = 4500
                 c2 = cal
             End If
 
-            updateTimer.Enabled = True
             Return True
         End If
 

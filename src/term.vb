@@ -76,6 +76,12 @@ Public Class term
         If globals.AppActiveForm = "WiCell" Then
             WiCell.updateTimer.Enabled = True
         End If
+        If globals.AppActiveForm = "JackControl" Then
+            JackControl.UpdateTimer.Enabled = True
+        End If
+        If globals.AppActiveForm = "JackPendant" Then
+            JackPendant.UpdateTimer.Enabled = True
+        End If
         ' When this window is the active form, closing it shows Connect2 and ends the application
         ' instead of resuming a device screen.
         If globals.AppActiveForm = "Term" Then
@@ -166,6 +172,12 @@ Public Class term
         End If
         If globals.AppActiveForm = "Door2" Then
             Door2.UpdateTimer.Enabled = False
+        End If
+        If globals.AppActiveForm = "JackControl" Then
+            JackControl.UpdateTimer.Enabled = False
+        End If
+        If globals.AppActiveForm = "JackPendant" Then
+            JackPendant.UpdateTimer.Enabled = False
         End If
     End Sub
 

@@ -26,12 +26,12 @@ ende:
     Private pingchar As Byte
 
     ''' <summary>
-    ''' Sends the counter as decimal text, so 48 sends "48"; past 125 it wraps to 48.
+    ''' Sends the counter as one character, so 48 sends "0"; past 125 ("}") it wraps to 48.
     ''' </summary>
     Private Sub t2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t2.Tick
 
         If (cb_ping.Checked) Then
-            bt.sport.Write(CStr(pingchar))
+            bt.sport.Write(Chr(pingchar))
             pingchar += 1
             If (pingchar > Asc("}")) Then pingchar = Asc("0")
         End If

@@ -8,7 +8,6 @@
 Module Link2
     Class Device
         Public Address, Name, Family, Eol As String
-        Public ClassOfDevice As String = "001f00"
         Public Boot As String = "legacy"
         Public Off As Boolean
         Public Keys As New List(Of String)
@@ -96,8 +95,6 @@ Module Link2
                 Next
             ElseIf key = "boot" Then
                 d.Boot = value
-            ElseIf key = "class" Then
-                d.ClassOfDevice = value
             ElseIf key = "off" Then
                 d.Off = True
             Else
@@ -153,10 +150,6 @@ Module Link2
     End Function
 
     Function Factor(d As Device, s As String, ByRef pos As Integer) As Double
-        If s(pos) = "-"c Then
-            pos += 1
-            Return -Factor(d, s, pos)
-        End If
         If s(pos) = "("c Then
             pos += 1
             Dim r = Expr(d, s, pos)
@@ -284,20 +277,21 @@ Module Link2
             End If
         End If
         Dim skip = b = 10 And lastWasCr
-        lastWasCr = b = 13
+        lastWasCr = False
         If skip Then Return
         If dataMode AndAlso dev.Family = "echo" Then
             Echo(b)
             Return
         End If
         If b = 13 Or b = 10 Then
+            lastWasCr = b = 13
             Dim text = Latin(line)
             line.Clear()
             If dataMode Then DeviceLine(text) Else CommandLine(text)
             Return
         End If
         line.Add(b)
-        If Latin(line) = "+++" Then
+        If Latin(line).EndsWith("+++") Then
             line.Clear()
             Escape()
         End If
@@ -314,9 +308,10 @@ Module Link2
             End If
             Return
         End If
+        Dim out = line.ToArray()
         line.Clear()
         Note(">", t)
-        Send(Encoding.ASCII.GetBytes(t), t)
+        Send(out, t)
     End Sub
 
     Sub Escape()
@@ -350,7 +345,7 @@ Module Link2
                 Thread.Sleep(1000)
                 Dim n = 0
                 For Each d In devices.Where(Function(x) Not x.Off)
-                    Say("INQUIRY_PARTIAL " & d.Address & " " & d.ClassOfDevice)
+                    Say("INQUIRY_PARTIAL " & d.Address & " 001f00")
                     n += 1
                     Thread.Sleep(20)
                 Next
