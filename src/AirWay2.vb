@@ -67,7 +67,7 @@ Public Class AirWay2
         Dim tmpVal As String
 
         ' The timer stays off for the whole tick because the device reads and waits take longer
-        ' than the 1000 ms interval. It is switched back on at the end.
+        ' than the 1000 ms interval. It is switched back on at the end while a device is connected.
         updateTimer.Enabled = False
 
         ' The reply lists the active signals one character each: 1-4 are the inputs, 5-8 the
@@ -174,7 +174,7 @@ Public Class AirWay2
             End If
         End If
 
-        updateTimer.Enabled = True
+        If bt.ConnectedDevice <> "" Then updateTimer.Enabled = True
 
     End Sub
 

@@ -83,9 +83,8 @@ Public Class CheckPoint
         Utility_Functions.Wait(100)
 
         ' Setting Value raises ValueChanged, which queues an "I" update. The updatelist.Clear
-        ' below drops that echo so the unit's own ID is not sent back. NumericUpDown throws if the
-        ' reply is outside 0..255.
-        nud_id.Value = CInt(bt.GetP("i", 1500))
+        ' below drops that echo so the unit's own ID is not sent back.
+        nud_id.Value = Utility_Functions.SafeVal(bt.GetP("i", 1500), 0, 255)
         Utility_Functions.Wait(100)
 
         PopulateUsage(False)

@@ -440,7 +440,7 @@ Public Class ConfigWizard
                 Dim hType As Integer = bt.getNumericP("h") : Rtb1.AppendText(".") : Wait(300)
                 Dim sp1 As Integer = bt.getNumericP("o") : Rtb1.AppendText(".") : Wait(300)
                 Dim gain As Integer = bt.getNumericP("c") : Rtb1.AppendText(".") : Wait(300)
-                Dim notifyTo As String = bt.getNumericP("u@") : Rtb1.AppendText(".") : Wait(300)
+                Dim notifyTo As String = bt.GetP("u@", 1500) : Rtb1.AppendText(".") : Wait(300)
                 Dim zero As Integer = bt.getNumericP("z") : Rtb1.AppendText(".") : Wait(300)
                 Dim latency As Integer = bt.getNumericP("x") : Rtb1.AppendText(".") : Wait(300)
                 Dim loadCmd As String = bt.GetP("n", 1500) : Rtb1.AppendText(".") : Wait(300)
@@ -541,7 +541,7 @@ Public Class ConfigWizard
                 problemsFound = False
                 ' This is evaluated only when Connect2.foundSentinel is True. Otherwise the notify
                 ' field is never reported.
-                If (Not myIsNumeric(notifyTo) Or Not notifyTo.Contains("@")) And Connect2.foundSentinel Then
+                If Not (myIsNumeric(notifyTo) Or notifyTo.Contains("@")) And Connect2.foundSentinel Then
                     redtext("You havent told this device who to send alerts to. Enter a phone number or email address in the notify field.")
                 End If
                 If latency > 2000 Then
@@ -735,7 +735,7 @@ Public Class ConfigWizard
                         allGood = False
                     End If
                 Else
-                    If hType = 6 Then
+                    If hType = 3 Then
                         greentext("----Checking HoistNet Settings-----")
                         problemsFound = False
                         Wait(300)

@@ -204,7 +204,7 @@ Public Class HB200
 
             ' Combined load is only read from firmware above 4.25.
             If fwVer > 4.25 Then
-                If bt.doGetNum(31) = 1 Then
+                If cbSum.Checked Then
                     lload2.Visible = True
                     tbcload.Visible = True
                     ll2.Visible = True
@@ -361,7 +361,7 @@ Public Class HB200
         End Try
 
         Try
-            utility_Functions.setslider(tbSense, bt.doGetNum(16))
+            utility_Functions.setslider(tbSense, 31 - bt.doGetNum(16))
         Catch
             utility_Functions.setslider(tbSense, 15)
         End Try
@@ -567,7 +567,7 @@ Public Class HB200
             End Try
             If fwVer < 4.95 Then ' if less than version 4.95 80% was hard coded, so just 2000
                 off = 2042032
-                slope = CInt((2042031.8538 - off) / hSWL)
+                slope = CInt(2042031.8538 / hSWL)
             Else
                 off = 1636300
                 ' For example, a capacity of 10000 gives CInt(487.28574) = 487. The gain is sent

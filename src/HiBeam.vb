@@ -336,6 +336,7 @@ Public Class HiBeam
             updatetimer.Enabled = True
         Else
             doCal(1)
+            updatetimer.Enabled = True
         End If
         ' The backup is rewritten whether or not a value changed.
         config2File()
@@ -627,7 +628,7 @@ Public Class HiBeam
         Wait(100)
         Wait(100)
         Try
-            setslider(tbSense, bt.GetP("w", 1500))
+            setslider(tbSense, 31 - bt.GetP("w", 1500))
         Catch
             setslider(tbSense, 15)
         End Try

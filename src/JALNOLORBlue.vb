@@ -557,7 +557,7 @@ Public Class JALNOLORBlue
                 Case "MaxOut"
                     Maxout.Close()
                     Maxout.Dispose()
-                Case "Traffic-Lite"
+                Case "TrafficLite"
                     Traffic_Lite.Close()
                     Traffic_Lite.Dispose()
                 Case "HiBeam"

@@ -54,7 +54,7 @@ Public Class RangePro
             ' resolves outside FSU_Configs and is refused, and invalid path characters throw and
             ' are caught, so nothing is written.
             Dim cfgdir As String = Path.GetFullPath(mydocdir & "\FSU_Configs")
-            Dim cfgfile As String = Path.GetFullPath(mydocdir & "\FSU_Configs\MelratecXL-" & craneid.Text & ".txt")
+            Dim cfgfile As String = Path.GetFullPath(mydocdir & "\FSU_Configs\RangePro-" & craneid.Text & ".txt")
             If Not String.Equals(Path.GetDirectoryName(cfgfile), cfgdir, StringComparison.OrdinalIgnoreCase) Then Exit Sub
             fs = New StreamWriter(cfgfile)
         Catch
@@ -97,10 +97,10 @@ Public Class RangePro
         craneid.Text = bt.GetP("i", 1500)
         Wait(100)
         btname = bt.GetP("n", 1500)
-        If myIsNumeric(btname) Then tbMax.Value = CInt(btname)
+        If myIsNumeric(btname) Then tbMax.Value = tbMax.Maximum - CInt(btname)
         Wait(100)
         btname = bt.GetP("m", 1500)
-        If myIsNumeric(btname) Then tbMin.Value = CInt(btname)
+        If myIsNumeric(btname) Then tbMin.Value = tbMin.Maximum - CInt(btname)
         Wait(100)
         btname = bt.GetP("b", 1500)
         If myIsNumeric(btname) Then tbSense.Value = CInt(btname)

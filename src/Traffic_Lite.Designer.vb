@@ -602,7 +602,7 @@ Partial Class Traffic_Lite
         Me.Controls.Add(Me.tc)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.KeyPreview = True
-        Me.Name = "Traffic_Lite"
+        Me.Name = "TrafficLite"
         Me.Text = "Traffic_Lite"
         Me.tc.ResumeLayout(False)
         Me.General.ResumeLayout(False)

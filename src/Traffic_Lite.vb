@@ -231,7 +231,7 @@ Public Class Traffic_Lite
         Dim ix As Integer
         Dim strToSend As String
         ' The tick can block for several seconds on link reads and Waits. Disabling the timer
-        ' stops ticks from overlapping, and it is re-enabled at the end.
+        ' stops ticks from overlapping, and it is re-enabled at the end while a device is connected.
         UpdateTimer.Enabled = False
         Try
             If rbQlink.Checked Or rbFreq.Checked Then
@@ -388,7 +388,7 @@ Public Class Traffic_Lite
                 updatelist.Clear()
             End If
         End If
-        UpdateTimer.Enabled = True
+        If bt.ConnectedDevice <> "" Then UpdateTimer.Enabled = True
     End Sub
 
     Private Sub Traffic_Lite_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress

@@ -15,6 +15,8 @@ Module Link2
         Public Clocks As New Dictionary(Of String, TimeSpan)
         Public Lists As New Dictionary(Of String, List(Of String))
         Public WriteMap As New Dictionary(Of Char, Char)
+        Public Locked As String = ""        ' write keys refused until "<unlock>" in this call
+        Public Unlocked As Boolean
 
         Function List(name As String) As List(Of String)
             If Lists.ContainsKey(name) Then Return Lists(name)
@@ -95,6 +97,8 @@ Module Link2
                 Next
             ElseIf key = "boot" Then
                 d.Boot = value
+            ElseIf key = "locked" Then
+                d.Locked = value.Replace(" ", "")
             ElseIf key = "off" Then
                 d.Off = True
             Else
@@ -383,6 +387,7 @@ Module Link2
         confirming = Nothing
         Say("CONNECT 0 RFCOMM 1")
         dev = d
+        d.Unlocked = False
         dataMode = True
         line.Clear()
         If d.Lists.ContainsKey("nmea") Then StartStream("nmea", 1000)
@@ -392,7 +397,12 @@ Module Link2
 
     Sub DeviceLine(text As String)
         Note(">", text)
+        If text = "<unlock>" Then dev.Unlocked = True
         If text.Trim() = "" OrElse text.StartsWith("<") Then Return
+        If dev.Locked.Contains(text(0)) AndAlso Not dev.Unlocked Then
+            Note("!", "refused without <unlock>: " & text)
+            Return
+        End If
         If dev.Family = "letters" Then LettersLine(dev, text) Else RegistersLine(dev, text)
     End Sub
 
@@ -453,7 +463,7 @@ Module Link2
                 Store(d, key, v)
                 Say("@" & key & "=" & v)
             End If
-        ElseIf n = 41 AndAlso d.Lists.ContainsKey("log") Then
+        ElseIf n = 41 AndAlso d.Lists.ContainsKey("log") AndAlso Not d.Values.ContainsKey(key) Then
             For Each r In d.List("log")
                 Say(r)
             Next
