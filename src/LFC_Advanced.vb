@@ -95,8 +95,8 @@ Public Class LFC_Advanced
 
 
     Private Sub pbDone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbDone.Click
-        ' Changes still counting down are dropped, not sent.
-        updatelist.Clear()
+        updateTO = 1
+        Timer1_Tick(Me, Nothing)
         Timer1.Enabled = False
         MelratecDX.updateTimer.Enabled = True
         Close()

@@ -54,9 +54,9 @@ Partial Class Manual_Cal
         '
         'tbMan_Cal
         '
-        Me.tbMan_Cal.Location = New System.Drawing.Point(93, 12)
+        Me.tbMan_Cal.Location = New System.Drawing.Point(110, 12)
         Me.tbMan_Cal.Name = "tbMan_Cal"
-        Me.tbMan_Cal.Size = New System.Drawing.Size(140, 20)
+        Me.tbMan_Cal.Size = New System.Drawing.Size(123, 20)
         Me.tbMan_Cal.TabIndex = 0
         '
         'Manual_Cal

@@ -148,11 +148,11 @@ Public Class MelratecDX
 
 
         ivalue = bt.doGetNum(40)
-        If ivalue > Me.cbHClass.Items.Count Then ivalue = 0
+        If ivalue >= Me.cbHClass.Items.Count Then ivalue = 0
         Me.cbHClass.SelectedIndex = ivalue
 
         ivalue = bt.doGetNum(41)
-        If ivalue > Me.cbCClass.Items.Count Then ivalue = 0
+        If ivalue >= Me.cbCClass.Items.Count Then ivalue = 0
         Me.cbCClass.SelectedIndex = ivalue
 
         Try
@@ -353,7 +353,7 @@ Public Class MelratecDX
         End If
 
         If fwVersion > 21.05 Then
-            If bt.GetP(32, 1500) = "1" Then
+            If bt.doGet(32, 1500) = "1" Then
                 f.WriteLine("Overload lockout enabled")
 
                 If cbLocked.Checked Then
@@ -1521,6 +1521,8 @@ Public Class MelratecDX
                 ' writing to the crane so log who's done it on this device
 
                 If MsgBox("Warning, an overload on this device may indicate a failure of the primary overload system of the crane. If you are not 100% sure that the primary overload device is functional then you should NOT unlock the crane!" + vbCrLf + "Are you sure you wish to continue.", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Critical") <> MsgBoxResult.Yes Then
+                    Me.cbLocked.Checked = True
+                    updateTimer.Enabled = True
                     Return
                 End If
                 s = InputBox("Please enter your name, it will be logged against this event:", "Unlock authorisation")

@@ -55,7 +55,7 @@ Public Class MelratecSL
 
         Dim t As String = bt.doGet(70, 1500)
         cbReeve.Checked = bt.doGet(34, 1500) = "1"
-        rbDC.Checked = bt.doGet(23, 1500) = "1"
+        If bt.doGet(23, 1500) = "1" Then rbDC.Checked = True Else rbAC.Checked = True
 
         zero = bt.doGetNum("15")
         cal = bt.doGetNum("14")
@@ -98,7 +98,7 @@ Public Class MelratecSL
         sw.WriteLine("zero:" + zero.ToString)
         If rbNC.Checked Then sw.WriteLine("Limit contacts normally closed") Else sw.WriteLine("Limit contacts normally open")
         ' Lockout lines are written only when register 32 reads "1".
-        If bt.GetP(32, 1500) = "1" Then
+        If bt.doGet(32, 1500) = "1" Then
             sw.WriteLine("Overload lockout enabled")
             If cbLocked.Checked Then sw.WriteLine("Crane Locked") Else sw.WriteLine("Crane unlocked")
         End If
@@ -607,7 +607,7 @@ Public Class MelratecSL
         ' Unlocking needs a confirmation and a name. Each unlock is logged to its own timestamped
         ' file under FSU_Configs.
         If Not cbLocked.Checked Then
-            If MsgBox("Warning, an overload on this device may indicate a failure of the primary overload system of the crane. If you are not 100% sure that the primary overload device is functional then you should NOT unlock the crane!" + vbNewLine + "Are you sure you wish to continue.", vbQuestion + vbCritical + vbYesNo, "Critical") <> MsgBoxResult.Yes Then Return
+            If MsgBox("Warning, an overload on this device may indicate a failure of the primary overload system of the crane. If you are not 100% sure that the primary overload device is functional then you should NOT unlock the crane!" + vbNewLine + "Are you sure you wish to continue.", vbQuestion + vbCritical + vbYesNo, "Critical") <> MsgBoxResult.Yes Then cbLocked.Checked = True : updateTimer.Enabled = True : Return
             Dim who As String = InputBox("Please enter your name, it will be logged against this event:", "Unlock authorisation")
 
             Dim homeFolder As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -684,11 +684,12 @@ Public Class MelratecSL
         shockPlot.Left = 5
         shockPlot.Width = 800
         shockPlot.Height = 400
+        Wait(200)
 
         Dim mi, ma, j, v As Integer
         mi = 999999
         ma = 0
-        For i = 4 To 404 Step 4
+        For i = 4 To 400 Step 4
             j = bytes2long(junk(i), junk(i + 1), junk(i + 2), junk(i + 3))
             If j > ma Then ma = j
             If j < mi Then mi = j
@@ -701,12 +702,13 @@ Public Class MelratecSL
         Dim ox, oy As Integer
         ox = 0 : oy = 0
         For i = 0 To 99
-            j = bytes2long(junk(i), junk(i + 1), junk(i + 2), junk(i + 3))
+            j = bytes2long(junk(4 + 4 * i), junk(5 + 4 * i), junk(6 + 4 * i), junk(7 + 4 * i))
             v = shockPlot.Height - ((j - mi) / scale)
 
             gr.DrawLine(p, ox, oy, i * 4, v)
             ox = i * 4 : oy = v
         Next
+        updateTimer.Enabled = True
     End Sub
 
 End Class

@@ -272,8 +272,8 @@ Public Class WiCell
         If Not found Then
             i = 0
             ' When all ten slots are used, the new point overwrites the first entry whose point is
-            ' not below z.
-            Do While z > mptcal(i).point And i < 10 And mptcal(i).point > 0
+            ' not below z, or the last entry.
+            Do While i < 9 AndAlso z > mptcal(i).point AndAlso mptcal(i).point > 0
                 i += 1
             Loop
 

@@ -117,11 +117,11 @@ Partial Public Class MaxoutDX
         ' that group was read.
         If fwVersion > 21.21 Then
             cf.Write("Traffic Lite limit 1:" & tbTLLoad1.Text)
-            If rbTLNC1.Checked Then cf.WriteLine(", N/O") Else cf.WriteLine(", N/C")
+            If rbTLNC1.Checked Then cf.WriteLine(", N/C") Else cf.WriteLine(", N/O")
             cf.Write("Traffic Lite limit 2:" & tbTLLoad2.Text)
-            If rbTLNC2.Checked Then cf.WriteLine(", N/O") Else cf.WriteLine(", N/C")
+            If rbTLNC2.Checked Then cf.WriteLine(", N/C") Else cf.WriteLine(", N/O")
             cf.Write("Traffic Lite limit 3:" & tbTLLoad3.Text)
-            If rbTLNC3.Checked Then cf.WriteLine(", N/O") Else cf.WriteLine(", N/C")
+            If rbTLNC3.Checked Then cf.WriteLine(", N/C") Else cf.WriteLine(", N/O")
         End If
         cf.Close()
 

@@ -53,6 +53,10 @@ Public Class ndiag
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Close()
+    End Sub
+
+    Private Sub ndiag_FormClosed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         Select Case AppActiveForm
             Case "Saber6"
                 Saber6.UpdateTimer.Enabled = True
@@ -88,8 +92,6 @@ Public Class ndiag
         End Select
         ptimer.Enabled = False
         x = 0
-        ' The form is hidden rather than closed, so the instance is kept.
-        Me.Hide()
     End Sub
 
     ''' <summary>
@@ -99,13 +101,13 @@ Public Class ndiag
         Dim g2 As String
         g2 = bt.GetP("?1", 1500)
 
-        If x = 0 Then
-            g.Clear(Color.White)
-            mean = g2
-        End If
-
         ' A reading that fails conversion is skipped without drawing.
         Try
+            If x = 0 Then
+                g.Clear(Color.White)
+                mean = g2
+            End If
+
             ' Each 100 units of difference from the baseline moves the point one pixel, with the
             ' baseline at mid-height and higher readings drawn higher. For example, with a height
             ' of 161 and a reading 500 above the mean, y = 161 - (5 + 80.5) = 75.5, which CInt
