@@ -51,11 +51,16 @@ Public Class Connect2
                 ' shown again.
                 If AppActiveForm <> "" Then
                     Dim v As Boolean = True
-                    For Each f In Application.OpenForms
-                        If f.name.ToString.ToUpper = AppActiveForm.ToUpper Then
-                            v = False
-                        End If
-                    Next
+                    Try
+                        For Each f In Application.OpenForms
+                            If f.name.ToString.ToUpper = AppActiveForm.ToUpper Then
+                                v = False
+                            End If
+                        Next
+                    Catch ex As InvalidOperationException
+                        ' A form opened or closed on the UI thread meanwhile; the next loop looks again.
+                        v = False
+                    End Try
                     If v Then
                         AppActiveForm = ""
                         showMySelf()
