@@ -12,7 +12,7 @@ Public Class Accesspack
     ''' Write counterparts of readParameterList. An entry here and its partner there must always
     ''' move together.
     ''' </summary>
-    Dim writPearameterList() As String = {"B", "C", "E", "F", "G", "J", "K", "M", "N", "O", "P", "R", "T", "W", "X", "#", "]", ")", "=", """", "\", ";"}
+    Dim writPearameterList() As String = {"B", "C", "E", "F", "G", "J", "K", "M", "N", "O", "P", "R", "T", "W", "X", "$", "]", ")", "=", """", "|", ";"}
     ''' <summary>
     ''' Last reply for each read command fetched through lGetP during Populate. Compare_Preset_File
     ''' matches presets against this instead of querying the unit again.
@@ -335,11 +335,13 @@ Public Class Accesspack
     End Function
 
     ''' <summary>
-    ''' Turns a unit serial into a date by adding i + 1 days to 1 Jan 2000.
+    ''' Turns a unit serial into the date myDateSerial gives it: i + 1 days after 1 Jan 2000, one
+    ''' day less in leap years.
     ''' </summary>
     Function mySerialDate(ByVal i As Integer) As Date
         Dim d As New Date(2000, 1, 1)
         d = d.AddDays(i + 1)
+        If myDateSerial(d) > i Then d = d.AddDays(-1)
         Return d
     End Function
 
@@ -377,6 +379,7 @@ Public Class Accesspack
         If fwVer = 0 Then
             MsgBox("Hmm, having some problems talking to this AccessPack." & vbCrLf & "Try turning it off then back on before reconnecting.", MsgBoxStyle.Exclamation, "A problem")
             doExit()
+            Exit Sub
         End If
 
         tbClass.Text = lGetP("q")
@@ -671,7 +674,7 @@ Public Class Accesspack
 
         If fwVer > 5.3 Then
             Wait(100)
-            If lGetP("\") = 1 Then
+            If lGetP("\") = "1" Then
                 cbLowPower.Checked = True
             Else
                 cbLowPower.Checked = False

@@ -63,7 +63,7 @@ Public Class Door2
         End If
     End Sub
 
-    Private Sub Door2_InputLanguageChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.InputLanguageChangedEventArgs) Handles Me.InputLanguageChanged
+    Private Sub Door2_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
         UpdateTimer.Enabled = False
         ' Forces any pending edits out at once, before the app is closed.

@@ -170,7 +170,7 @@ Public Class HoistnetGW
         ' Only the selected tab's values are read, which keeps each tick to a few requests.
         If tc.SelectedIndex = 0 Then
             'channel 1 
-            If tbBound1.Text <> "Unbound" Then
+            If tbBound1.Text <> "" Then
                 b_Bound2.Enabled = True
                 cmd = bt.doGet(54, 1500)
                 Select Case cmd
@@ -190,7 +190,7 @@ Public Class HoistnetGW
                 b_Bound2.Enabled = False
             End If
             Wait(100)
-            If tbBound2.Text <> "Unbound" Then
+            If tbBound2.Text <> "" Then
                 cmd = bt.doGet(55, 1500)
                 Select Case cmd
                     Case "0"
@@ -268,7 +268,7 @@ Public Class HoistnetGW
                 updatelist.Clear()
             End If
         End If
-        updatetimer.Enabled = True
+        If bt.ConnectedDevice <> "" Then updatetimer.Enabled = True
     End Sub
 
     Private Sub b_Bound_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_Bound.Click
@@ -336,7 +336,7 @@ Public Class HoistnetGW
     Private Sub tb_fw_ver_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tb_fw_ver.MouseDoubleClick
         ' Factory reset only runs when Shift is held during the double-click.
         If My.Computer.Keyboard.ShiftKeyDown Then
-            If MsgBox("Restore factory defaults?", MsgBoxStyle.Question, "Reset HoistnetGW") <> MsgBoxResult.Ok Then Exit Sub
+            If MsgBox("Restore factory defaults?", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "Reset HoistnetGW") <> MsgBoxResult.Ok Then Exit Sub
             bt.doSet(1, "Unconfigured")
             Wait(100)
             bt.doSet(12, "0")

@@ -31,6 +31,7 @@ Public Class apgw
     ''' </summary>
     Public Sub populate()
 
+        AppActiveForm = "apgw"
         updateTimer.Enabled = False
 
         tbfw.Text = bt.doGet(2, 1500)

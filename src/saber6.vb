@@ -67,9 +67,9 @@ Public Class Saber6
         For k As Integer = 0 To i - 1
             ' pull back'
             rdat = bt.GetP("GET 90 " & k, 1500) ' 90 = event read by index command'
-            ' Drops the first four characters of each reply, so every reply must be at least that
-            ' long.
-            tb_logons.Text = tb_logons.Text + rdat.Substring(4) + vbNewLine
+            ' Drops the first four characters of each reply ("@90="); a shorter one, such as the "*"
+            ' of a timeout, gives an empty line.
+            tb_logons.Text = tb_logons.Text + Mid(rdat, 5) + vbNewLine
             utility_functions.Wait(100)
             If pb1.Visible Then
                 ' Never reaches 100: with i = 30 the last step is 29 * 100 / 30 = 96.67, rounded
@@ -147,11 +147,13 @@ Public Class Saber6
         Return Days - 1
     End Function
     ''' <summary>
-    ''' Adds i + 1 days to 1 Jan 2000, e.g. 59 gives 1 Mar 2000.
+    ''' The date myDateSerial gives i: i + 1 days after 1 Jan 2000, one day less in leap years, e.g.
+    ''' 60 gives 1 Mar 2000.
     ''' </summary>
     Private Function mySerialDate(ByVal i As Integer) As DateTime
         Dim t As New DateTime(2000, 1, 1)
         t = t.AddDays(i + 1)  ' since the range is 1 - 36525 days from 1/1/2000 - 31/12/NineteetyNine'
+        If myDateSerial(t) > i Then t = t.AddDays(-1)
         Return t
     End Function
     ''' <summary>
@@ -192,6 +194,7 @@ Public Class Saber6
             MsgBox("Hmm, having some problems talking to this Saber 6." + vbNewLine + _
                    "Try turning it off then back on before reconnecting.", MsgBoxStyle.Exclamation, "A problem")
             doExit()
+            Exit Sub
         End If
         bt.doSet(60, myGetDate) ' let's set the real time clock for starters'
         tbClass.Text = bt.doGet(4, 1500)      ' PIN Config works slightly differently in BT'

@@ -142,7 +142,7 @@ Module utility_functions
     ''' throws. "C:\a\fw.hex" gives "fw".
     ''' </summary>
     Public Function getFileBaseName(ByVal filepath As String) As String
-        Dim starti As Integer = InStrRev(filepath, "\")
+        Dim starti As Integer = InStrRev(filepath.Replace("/", "\"), "\")
         Dim lasti As Integer = InStrRev(filepath, ".")
         Return filepath.Substring(starti, lasti - starti - 1)
     End Function
