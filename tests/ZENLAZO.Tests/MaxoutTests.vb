@@ -25,6 +25,9 @@ Public Class MaxoutTests
         Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
         If f Is Nothing Then Return
         Dim all = Descendants(f).ToList()
+        ' A list is filled in its form's Load, which lets this timer tick first: wait for the item.
+        Dim first = If(answers.Count > 0, answers.Peek().Split("|"c)(0), "")
+        If first.StartsWith("=") AndAlso all.OfType(Of ListBox).Any(Function(l) Not l.Items.Cast(Of Object).Any(Function(i) i.ToString().Contains(first.Substring(1)))) Then Return
         Dim msg = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         seen.Add(If(msg IsNot Nothing, CStr(msg.GetValue(f)), String.Join(" ", all.OfType(Of Label).Select(Function(l) l.Text))))
         If onDialog IsNot Nothing Then onDialog()
@@ -411,5 +414,48 @@ Public Class MaxoutTests
         Assert.Empty(CalPoints(f))
         bt.doSet(13, "520000")
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MelratecDXUnlocksBindsResetsAndSendsOldFirmwareToUpdate()
+        link.Open("Hoist-DX")
+        Dim f = MyProject.Forms.MelratecDX
+        Dim mark = link.Log().Length
+        f.cbLocked.Checked = True
+        LogFor(mark, "SET 33 1")
+        Answer("No")
+        f.cbLocked.Checked = False
+        Assert.True(f.cbLocked.Checked)
+        Assert.True(f.updateTimer.Enabled)
+        mark = link.Log().Length
+        Answer("Yes", "=DX Tester|OK")
+        f.cbLocked.Checked = False
+        Assert.Contains("] SET 33 0", LogFor(mark, "SET 33 0"))
+        utility_functions.Wait(3500)
+        Assert.False(f.cbLocked.Checked)
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "FSU_Configs")
+        If Not utility_functions.CheckForInternetConnection() Then
+            Assert.Contains(" by DX Tester ", IO.File.ReadAllText(IO.Directory.GetFiles(folder, "MelratecDX-DX-HOIST1_unlock_*").Max()))
+        End If
+
+        mark = link.Log().Length
+        Answer("=Mel1|pbBind", "Yes")
+        Link2Fixture.CallByName2(f, "bPickNet1_Click", f, EventArgs.Empty)
+        Link2Fixture.CallByName2(f, "reset_count_Click", f, EventArgs.Empty)
+        Assert.Equal({"0", "Not logged", "never"}, {f.tbOLCount.Text, f.tbOLLast.Text, f.tbOLLastAt.Text})
+        bt.doSet(40, "10")
+        Link2Fixture.CallByName2(f, "bReset_Settings_Click_1", f, EventArgs.Empty)
+        Assert.Equal(0, f.cbHClass.SelectedIndex)
+        bt.doSet(40, "2")
+        Dim log = link.Log().Substring(mark)
+        For Each l In {"70 00:07:80:4A:04:01", "34 1", "998 #"}
+            Assert.Contains("] SET " & l & vbLf, log)
+        Next
+
+        bt.doSet(2, "21.2")
+        onDialog = Sub() bt.doSet(2, "24.0")
+        f.Populate()
+        Assert.StartsWith("There is a required firmware update", seen.Last())
+        Assert.Equal("", AppActiveForm)
     End Sub
 End Class
