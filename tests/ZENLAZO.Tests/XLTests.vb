@@ -323,7 +323,7 @@ Public Class XLTests
         Dim f = MyProject.Forms.XL
         Dim txt = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
         answers.Enqueue(Sub(d)
-                            utility_functions.Wait(2000)
+                            WaitFor(Function() MyProject.Forms.XLDIAG.tbdiag.Text.Contains("WAN: registered"), 20000)
                             MyProject.Forms.XLDIAG.bsave.PerformClick()
                             d.Close()
                         End Sub)
