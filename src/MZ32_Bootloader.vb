@@ -42,6 +42,9 @@ Public Class MZ32_Bootloader
     Public Property VerStr As String
     Public Property crc As UInt16 = 0
     Public Property flashErased As Boolean = False
+    ' flashWritten: every write frame was acknowledged; deviceTimedOut: a command used up its retries.
+    Public Property flashWritten As Boolean = False
+    Public Property deviceTimedOut As Boolean = False
 
     Private RxFrameValid As Boolean
     Private LastSentCommand As Byte
@@ -98,7 +101,8 @@ Public Class MZ32_Bootloader
         Dim intBuffLen As UInt16
 
         If (Me.sp1.IsOpen) Then
-            If (Me.sp1.BytesToRead <> 0) Then
+            ' A time-out is handled here too when no byte is waiting (the read then returns 0).
+            If (Me.sp1.BytesToRead <> 0) Or NoResponseFromDevice Then
                 'read data from I/O port
                 intBuffLen = readport(RxBuff, UBound(RxBuff) - 10)
 
@@ -130,6 +134,7 @@ Public Class MZ32_Bootloader
     Public Sub HandleNoResponse()
         If ((LastSentCommand = MZ32_GET_VERSION) Or (LastSentCommand = MZ32_ERASE_FLASH) Or (LastSentCommand = MZ32_WRITE_FLASH) Or (LastSentCommand = MZ32_VERIFY_FLASH)) Then
             MsgBox("Timeout", MsgBoxStyle.Exclamation, "error")
+            deviceTimedOut = True
         End If
     End Sub
 
@@ -154,6 +159,7 @@ Public Class MZ32_Bootloader
                 ResetHexFilePtr = False
                 If (Not SendCommand(MZ32_WRITE_FLASH, MaxRetry, TxRetryDelay)) Then
                     ResetHexFilePtr = True
+                    flashWritten = True
                 End If
             Case Else
 

@@ -174,14 +174,18 @@ Public Class ManageFirmware
 
     End Sub
     ''' <summary>
-    ''' inProc brackets the dial so FormClosing and Animator_Tick can wait for it before hanging up.
+    ''' inProc brackets the dial so FormClosing and Animator_Tick can wait for it before hanging up;
+    ''' it is cleared even when dial throws (under Mono ReadExisting times out when nothing waits).
     ''' The second argument is True only for accesspackm and saber6m.
     ''' </summary>
     Private Sub Bw_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Bw.DoWork
         Dim bg As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
         inProc = True
-        bt.dial(GetBTAddress(myDev), (myDevType = "accesspackm") Or (myDevType = "saber6m"))
-        inProc = False
+        Try
+            bt.dial(GetBTAddress(myDev), (myDevType = "accesspackm") Or (myDevType = "saber6m"))
+        Finally
+            inProc = False
+        End Try
     End Sub
     ''' <summary>
     ''' Owner-drawn so each entry uses the brush its MyListItem carries, green for newer and dark
@@ -686,7 +690,7 @@ Public Class ManageFirmware
 
         mz32.SendCommand(2, 3, 5000)
         ' The erase wait ends at the erase reply or when its retries are used up (GetProgress 0);
-        ' the write wait ends when GetProgress, on a 0 to 100 scale, reaches 100.
+        ' the write wait ends when every frame is acknowledged or the device stops acknowledging.
         While mz32.flashErased = False And mz32.GetProgress(0, 100) > 0
             Wait(100)
         End While
@@ -694,11 +698,15 @@ Public Class ManageFirmware
 
         mz32.SendCommand(3, 3, 500)
         pb.Visible = True
-        While mz32.GetProgress(0, 100) < 100
+        While mz32.flashWritten = False And mz32.deviceTimedOut = False
             pb.Value = mz32.GetProgress(0, 100)
             Wait(500)
         End While
         pb.Visible = False
+        If mz32.deviceTimedOut Then
+            mz32.ClosePort()
+            Return False
+        End If
         MsgBox("!!Woo bloody hoo!!", MsgBoxStyle.Information, "lalala")
 
         mz32.SendCommand(5, 1, 500)

@@ -14,11 +14,11 @@ Public Class FirmwareTests
         link = fixture
     End Sub
 
-    ' Intel HEX records of 80 bytes from 1FFE0h: a 04 record per 64 KiB page, 16 data bytes a
-    ' record, the end record; badRecord gets a wrong checksum.
-    Private Shared Function Records(Optional ByVal badRecord As Integer = -1) As List(Of Byte())
+    ' Intel HEX records from 1FFE0h to last (80 bytes, one MZ32 frame, unless told): a 04 record per
+    ' 64 KiB page, 16 data bytes a record, the end record; badRecord gets a wrong checksum.
+    Private Shared Function Records(Optional ByVal badRecord As Integer = -1, Optional ByVal last As Integer = &H2002F) As List(Of Byte())
         Dim list As New List(Of Byte())
-        For a As Integer = &H1FFE0 To &H2002F Step 16
+        For a As Integer = &H1FFE0 To last Step 16
             If a = &H1FFE0 Or (a And &HFFFF) = 0 Then list.Add(Rec(0, 4, New Byte() {0, CByte(a >> 16)}))
             list.Add(Rec(a And &HFFFF, 0, Enumerable.Range(a, 16).Select(Function(i) CByte(i * 7 And 255)).ToArray()))
         Next
@@ -69,7 +69,8 @@ Public Class FirmwareTests
                                    mf.lbFirmwares.SelectedIndex = mf.lbFirmwares.FindString(version & ":")
                                    If mf.lbFirmwares.SelectedIndex < 0 Then mf.Close() Else mf.BeginInvoke(New MethodInvoker(Sub() Link2Fixture.CallByName2(mf, "pbupdateover_Click", Nothing, Nothing)))
                                End If
-                               If clock.Elapsed.TotalSeconds > 120 Then mf.Close()
+                               ' The watchdog closes the dialog once; closing waits for a running dial.
+                               If clock.Elapsed.TotalSeconds > 120 Then clock.Reset() : mf.Close()
                            End Sub
         t.Start()
         mf.ShowDialog(item.Tag & " " & item.Text, item.ImageIndex)
@@ -109,6 +110,20 @@ Public Class FirmwareTests
         Assert.Equal(HexText(Records()), Image("Hoist-SL"))
         Assert.Contains("You should power cycle the device", texts)
         Assert.DoesNotContain("An error occured", texts)
+    End Sub
+
+    ' The stand-in acknowledges no frame that holds a bad record: in the only frame, or in the second
+    ' of two after the first was written.
+    <Fact>
+    Public Sub AnMz32UpdateTheDeviceStopsAcknowledgingTimesOutAndFails()
+        For Each recs In {Records(2), Records(15, &H200FF)}
+            ' A version of its own each time: the failed update leaves its .hex open.
+            Dim texts = Flash("Hoist-SL", "MelratecSL", If(recs.Count > 8, "99.3", "99.2"), "1.1", recs, False)
+            Assert.Contains("Timeout", texts)
+            Assert.Contains("An error occured", texts)
+            Assert.DoesNotContain("You should power cycle the device", texts)
+            Assert.NotEqual(HexText(recs), Image("Hoist-SL"))
+        Next
     End Sub
 
     <Fact>
