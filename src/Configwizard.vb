@@ -97,8 +97,8 @@ Public Class ConfigWizard
                         redtext("The cranes capacity is " & size / 10 & "t, whereas the maximum load this unit can measure is " & Format(((6553400 - zero) / gain) / 1000, "0.0") & "t." & vbCrLf & "This display will not be able to show full load. You must recalibrate at a lower gain setting.")
                     End If
 
-                    If size > 9.999 And modeMT = 0 Then
-                        redtext("The cranes capacity is  " & size & "t but the display is set to Kg mode and can only display a maximum of 9.999t." & vbCrLf & "This is not a problem if the maximum load the crane will lift is < 10t.")
+                    If size / 10 > 9.999 And modeMT = 0 Then
+                        redtext("The cranes capacity is  " & size / 10 & "t but the display is set to Kg mode and can only display a maximum of 9.999t." & vbCrLf & "This is not a problem if the maximum load the crane will lift is < 10t.")
                     End If
                     ' Gain bands: 2 to 19 is reported as low quality, 20 to 79 as average, and 80
                     ' and up passes. Gain 1 is left to the no-calibration message.
@@ -514,7 +514,7 @@ Public Class ConfigWizard
                         allGood = False
                     End If
                 Else
-                    If hType = 6 Then
+                    If hType = 3 Then
                         greentext("----Checking HoistNet Settings-----")
                         problemsFound = False
                         Wait(300)

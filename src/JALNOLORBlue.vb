@@ -640,7 +640,7 @@ Public Class CalPtComparer : Implements IComparer
             val = -1
         ElseIf x.point = y.point Then
             val = 0
-        ElseIf x.point < y.point Then
+        ElseIf x.point < y.point And x.point <> 0 Then
             val = -1
         Else
             val = 1

@@ -191,15 +191,24 @@ Public Class HiBeamTests
         Dim f = MyProject.Forms.HiBeam
         f.tc.SelectedIndex = 1
         Dim m = Mark()
+        f.rbTons.Checked = True
+        f.rbKg.Checked = True
         ' Control Pro for 10 t: 6792330 / 10000 rounds to 679.
         Answering({"OK", "OK:10"}, Sub() Handler(f, "bControlPro_Click"))
         utility_functions.Wait(6000)
-        InOrder(m, "Z227200", "C679", "G1", "H3")
+        InOrder(m, "M0", "Z227200", "C679", "G1", "H3")
 
         ' Cal with 5 t on the hook: (average r - z) * 10 / kg, (300000 - 227200) * 10 / 5000.
         m = Mark()
         Answering({"OK:5"}, Sub() Handler(f, "b_h1_cal_Click"))
         InOrder(m, "z", "C146")
+
+        ' Check it on the 0-10 V input in kg mode: a 5 t hoist fits; 12.5 t is told in tons.
+        Answering({"OK:5"}, Sub() Handler(f, "pbCheckit_Click"))
+        Assert.DoesNotContain("Kg mode", MyProject.Forms.ConfigWizard.Rtb1.Text)
+        Answering({"OK:12.5"}, Sub() Handler(f, "pbCheckit_Click"))
+        Assert.Contains("capacity is  12.5t but", MyProject.Forms.ConfigWizard.Rtb1.Text)
+        MyProject.Forms.ConfigWizard.Close()
 
         ' A refused load leaves the display polling.
         Assert.Contains("too small a load", Answering({"OK:0.001", "OK"}, Sub() Handler(f, "b_h1_cal_Click")))
@@ -248,8 +257,9 @@ Public Class HiBeamTests
         f.tbEmail.Text = "crane@site.example"
         utility_functions.Wait(9000)
         InOrder(m, "SET 1 HB-BAY2A", "SET 27 3", "SET 28 1", "SET 74 1", "SET 61 1", "SET 17 " & If(relay Is f.rbNO1, 1, 0), "SET 13 120", "SET 16 6", "SET 15 123", "SET 25 crane@site.example")
-        ' Load summing shows the combined load; lb mode relabels the units.
-        Assert.Equal({"3500", "Show lb"}, {f.tbCombinedLoad.Text, f.rbKg.Text})
+        ' Load summing shows the combined load in its labelled box; lb mode relabels the units.
+        Assert.Equal({"3500", "Show lb"}, {f.tbcload.Text, f.rbKg.Text})
+        Assert.False(f.tbCombinedLoad.Visible)
 
         m = Mark()
         Answering({"OK:HiBeam Bay1"}, Sub() Handler(f, "bBind_Click"))

@@ -67,9 +67,9 @@ Public Class MaxoutTests
         Return link.Log().Substring(mark)
     End Function
 
-    ''' <summary>The calibration points the form lists, "point,factor", leaving out empty slots.</summary>
+    ''' <summary>The calibration points the form lists, "point,factor", up to the first empty slot.</summary>
     Private Shared Function CalPoints(ByVal f As WiCell) As IEnumerable(Of String)
-        Return f.tbCals.Lines.Skip(1).Where(Function(l) l.Contains(",") AndAlso Not l.Contains("-0,")).Select(Function(l) l.Substring(l.IndexOf("-") + 1)).ToList()
+        Return f.tbCals.Lines.Skip(1).TakeWhile(Function(l) l.Contains(",") AndAlso Not l.Contains("-0,")).Select(Function(l) l.Substring(l.IndexOf("-") + 1)).ToList()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -132,8 +132,11 @@ Public Class MaxoutTests
         Answer("=Mel1|OK")
         Link2Fixture.CallByName2(f, "bPickLogger_Click", f, EventArgs.Empty)
         Assert.Contains("] N?1", link.Log().Substring(mark))
-        Answer("=12.5|OK")
+        ' Check it in remote (HoistNet) mode checks the binding.
+        f.rbremote.Checked = True
+        LogFor(mark, "] H3", 20)
         Link2Fixture.CallByName2(f, "pbCheckit_Click", f, EventArgs.Empty)
+        Assert.Contains("Checking HoistNet Settings", MyProject.Forms.ConfigWizard.Rtb1.Text)
         Assert.Contains("Run finished", MyProject.Forms.ConfigWizard.Rtb1.Text)
         MyProject.Forms.ConfigWizard.Close()
         mark = link.Log().Length
