@@ -654,7 +654,7 @@ Public Class Connect2
             rocket.Show()
             ' rocketID is set after Show. The first Show raises Load, so code in Load cannot see
             ' the new rocketID yet.
-            rocket.rocketID = JALNOLOR_Device.Name
+            rocket.rocketID = JALNOLOR_Device.Text
         ElseIf (JALNOLOR_Device.ImageIndex = imgWapgw) Then
             Try
                 isJ94 = True

@@ -108,7 +108,7 @@ Public Class Door2
     Private Sub bFromMinus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bFromMinus.Click
         Dim d As Date = parseTime(tbFrom.Text)
         ' Steps back 15 minutes and never goes past midnight.
-        If d.Minute > 15 Then
+        If d.Minute >= 15 Then
             d = d.AddMinutes(-15)
         ElseIf d.Hour > 0 Then
             d = d.AddHours(-1)
@@ -151,7 +151,7 @@ Public Class Door2
 
     Private Sub bToMinus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bToMinus.Click
         Dim d As Date = parseTime(tbTo.Text)
-        If d.Minute > 15 Then
+        If d.Minute >= 15 Then
             d = d.AddMinutes(-15)
         ElseIf d.Hour > 0 Then
             d = d.AddHours(-1)

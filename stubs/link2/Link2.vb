@@ -14,7 +14,7 @@ Module Link2
         Public Values As New Dictionary(Of String, String)
         Public Clocks As New Dictionary(Of String, TimeSpan)
         Public Lists As New Dictionary(Of String, List(Of String))
-        Public WriteMap As New Dictionary(Of Char, Char)
+        Public WriteMap As New Dictionary(Of String, String)
         Public Locked As String = ""        ' write keys refused until "<unlock>" in this call
         Public Unlocked As Boolean
 
@@ -93,7 +93,7 @@ Module Link2
                 d.Lists(key.Substring(1)).Add(value)
             ElseIf key = "write" Then
                 For Each pair In value.Split(" "c)
-                    d.WriteMap(pair(0)) = pair(1)
+                    d.WriteMap(pair.Substring(0, pair.Length - 1)) = pair.Substring(pair.Length - 1)
                 Next
             ElseIf key = "boot" Then
                 d.Boot = value
@@ -110,11 +110,12 @@ Module Link2
     End Sub
 
     ' A value "=clock <format>" is the device's clock; "=<expression>" is worked out from other
-    ' keys: numbers, + - * / ( ), {key} and {#list} (a list's length), rounded to an integer.
+    ' keys: numbers, + - * / ( ), {key} and {#list} (a list's length), rounded to an integer. In
+    ' any other value, {key} is replaced by that key's value.
     Function ReadValue(d As Device, key As String) As String
         Dim v = d.Values(key)
         If d.Clocks.ContainsKey(key) Then Return (Now + d.Clocks(key)).ToString(v.Substring(7), inv)
-        If Not v.StartsWith("=") Then Return v
+        If Not v.StartsWith("=") Then Return RegularExpressions.Regex.Replace(v, "\{([^}]+)\}", Function(x) ReadValue(d, x.Groups(1).Value))
         Dim pos = 1
         Return Math.Round(Expr(d, v, pos)).ToString(inv)
     End Function
@@ -406,7 +407,7 @@ Module Link2
         If dev.Family = "letters" Then LettersLine(dev, text) Else RegistersLine(dev, text)
     End Sub
 
-    ' A key that is the whole line is read. Otherwise an upper-case first character (or one the
+    ' A key that is the whole line is read. Otherwise an upper-case first character (or a start the
     ' device's write map names) writes the longest key the line starts with, the rest being the
     ' value; any other line reads the longest key it starts with.
     Sub LettersLine(d As Device, l As String)
@@ -431,8 +432,9 @@ Module Link2
             streamName = Nothing
         ElseIf d.Values.ContainsKey(l) Then
             Say(ReadValue(d, l))
-        ElseIf d.WriteMap.ContainsKey(l(0)) OrElse Char.IsUpper(l(0)) Then
-            Dim w = If(d.WriteMap.ContainsKey(l(0)), d.WriteMap(l(0)), Char.ToLowerInvariant(l(0))) & l.Substring(1)
+        ElseIf d.WriteMap.Keys.Any(Function(x) l.StartsWith(x, StringComparison.Ordinal)) OrElse Char.IsUpper(l(0)) Then
+            Dim m = d.WriteMap.Keys.Where(Function(x) l.StartsWith(x, StringComparison.Ordinal)).OrderByDescending(Function(x) x.Length).FirstOrDefault()
+            Dim w = If(m Is Nothing, Char.ToLowerInvariant(l(0)) & l.Substring(1), d.WriteMap(m) & l.Substring(m.Length))
             Dim key = LongestKey(d, w)
             If key Is Nothing Then Note("!", "no key for " & l) Else Store(d, key, w.Substring(key.Length).Trim())
         Else

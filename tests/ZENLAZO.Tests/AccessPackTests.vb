@@ -312,10 +312,16 @@ Public Class AccessPackTests
         Link2Fixture.CallByName2(f, "bFromPlus_Click", f, EventArgs.Empty)
         Assert.Equal("SET 51 585", WaitFor(mark, "SET 51 585").Last())
         Link2Fixture.CallByName2(f, "bToMinus_Click", f, EventArgs.Empty)
+        Assert.Equal("SET 52 1005", WaitFor(mark, "SET 52 1005").Last())
+        ' From 00:15 both minus buttons step down to midnight.
+        f.tbFrom.Text = "00:15"
+        f.tbTo.Text = "00:15"
+        Link2Fixture.CallByName2(f, "bFromMinus_Click", f, EventArgs.Empty)
+        Link2Fixture.CallByName2(f, "bToMinus_Click", f, EventArgs.Empty)
         f.tb_Equipment_ID.Text = "DOOR-3"
         mark = link.Log().Length
         f.Close()
-        Assert.Equal({"SET 52 1005", "SET 1 DOOR-3", "+++"}, Received(mark))
+        Assert.Equal({"SET 51 0", "SET 52 0", "SET 1 DOOR-3", "+++"}, Received(mark))
         Assert.Equal("", bt.ConnectedDevice)
     End Sub
 

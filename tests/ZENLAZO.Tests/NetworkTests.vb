@@ -113,6 +113,6 @@ Public Class NetworkTests
         Dim titles = Answering(Sub() Link2Fixture.CallByName2(MyProject.Forms.rocket, "PictureBox1_Click", Nothing, EventArgs.Empty))
         MyProject.Forms.rocket.Close()
         Assert.Single(titles)
-        Assert.Single(net.Mails(), Function(m) m.Contains(" Location") AndAlso m.Contains("http://www.google.com/maps/place/"))
+        Assert.Single(net.Mails(), Function(m) m.Contains("Subject: " & link.Item("Alpha").Text & " Location") AndAlso m.Contains("http://www.google.com/maps/place/"))
     End Sub
 End Class
