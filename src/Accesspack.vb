@@ -150,7 +150,7 @@ Public Class Accesspack
             UpdateTO = 3
             ' Removing first keeps only the newest value per command. A plain Add would join the
             ' old and new values with a comma.
-            If updatelist.Get(cmd) <> Nothing Then updatelist.Remove(cmd)
+            If updatelist.Get(cmd) IsNot Nothing Then updatelist.Remove(cmd)
             updatelist.Add(cmd, valu)
         End If
     End Sub

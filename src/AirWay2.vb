@@ -16,7 +16,7 @@ Public Class AirWay2
     ''' </summary>
     Private Sub add2ul(ByVal cmd As String, ByVal valu As String)
         UpdateTO = 2
-        If updatelist.Get(cmd) <> Nothing Then updatelist.Remove(cmd)
+        If updatelist.Get(cmd) IsNot Nothing Then updatelist.Remove(cmd)
         updatelist.Add(cmd, valu)
     End Sub
 

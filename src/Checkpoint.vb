@@ -124,7 +124,7 @@ Public Class CheckPoint
         ' Each new edit restarts the countdown.
         UpdateTO = 3
         ' Removing before adding keeps one entry per command, holding the latest value.
-        If updatelist.Get(cmd) <> Nothing Then
+        If updatelist.Get(cmd) IsNot Nothing Then
             updatelist.Remove(cmd)
         End If
         updatelist.Add(cmd, valu)

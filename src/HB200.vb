@@ -81,7 +81,7 @@ Public Class HB200
         updateTO = 4
         ' A key that is already queued is replaced rather than added again, so each setting is
         ' sent at most once per batch.
-        If Not updatelist.Get(cmd.ToString) = Nothing Then
+        If Not updatelist.Get(cmd.ToString) Is Nothing Then
             updatelist.Remove(cmd)
         End If
         updatelist.Add(cmd, valu)

@@ -266,7 +266,7 @@ Public Class HiBeam
         updateTO = 3
         ' NameValueCollection.Add on an existing key appends a second value, which would be sent
         ' comma-joined. Removing the key first keeps only the latest value for each command.
-        If updatelist.Get(cmd) <> Nothing Then updatelist.Remove(cmd)
+        If updatelist.Get(cmd) IsNot Nothing Then updatelist.Remove(cmd)
         updatelist.Add(cmd, valu)
     End Sub
 

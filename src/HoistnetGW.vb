@@ -13,7 +13,7 @@ Public Class HoistnetGW
         ' Each edit restarts a four-tick countdown, and the timer ticks once a second, so writes
         ' go out about four seconds after the last change rather than on every keystroke.
         UpdateTO = 4
-        If updatelist.Get(cmd.ToString) = Nothing Then
+        If updatelist.Get(cmd.ToString) Is Nothing Then
         Else
             ' NameValueCollection.Add on an existing key would join both values with a comma, so
             ' the old entry is removed and only the newest value for a command is sent.

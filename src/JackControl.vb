@@ -12,7 +12,7 @@ Public Class JackControl
     ''' </summary>
     Private Sub add2ul(ByVal cmd As String, ByVal valu As String)
         UpdateTO = 2
-        If updatelist.Get(cmd) <> Nothing Then
+        If updatelist.Get(cmd) IsNot Nothing Then
             updatelist.Remove(cmd)
         End If
         updatelist.Add(cmd, valu)
@@ -204,7 +204,9 @@ Public Class JackControl
                 add2ul("210", ud_Channel.Value.ToString)
             Else
                 ' On Cancel, the channel read from the device is put back.
+                InitialUpdate = True
                 ud_Channel.Value = Val(bt.doGet(210, 1500))
+                InitialUpdate = False
             End If
         End If
     End Sub

@@ -15,7 +15,7 @@ Public Class JackPendant
         ' Debounce: a countdown of 2 means the queue is sent one to two seconds after the last
         ' edit. Each command keeps only its newest value, so typing "ABC" sends just "ABC".
         UpdateTO = 2
-        If updatelist.Get(cmd) <> Nothing Then updatelist.Remove(cmd)
+        If updatelist.Get(cmd) IsNot Nothing Then updatelist.Remove(cmd)
         updatelist.Add(cmd, valu)
     End Sub
     Private Sub config2file()
@@ -270,7 +270,9 @@ Public Class JackPendant
             If mydlg = Windows.Forms.DialogResult.OK Then
                 add2ul("210", ud_Channel.Value.ToString)
             Else
+                initialupdate = True
                 ud_Channel.Value = Val(bt.doGet(210, 1500))
+                initialupdate = False
             End If
         End If
     End Sub

@@ -51,7 +51,7 @@ Public Class LFC_Advanced
     Public Sub add2ul(ByVal cmd As String, ByVal valu As String)
         updateTO = 5
         ' Only the latest value per setting is kept and sent.
-        If updatelist.Get(cmd) <> Nothing Then
+        If updatelist.Get(cmd) IsNot Nothing Then
             updatelist.Remove(cmd)                                          ' remove old value if it exists
         End If
         updatelist.Add(cmd, valu)

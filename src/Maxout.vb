@@ -34,7 +34,7 @@ Partial Public Class Maxout
     ''' </summary>
     Private Sub add2ul(ByVal cmd As String, ByVal valu As String)
         UpdateTO = 3
-        If updatelist.Get(cmd) <> Nothing Then
+        If updatelist.Get(cmd) IsNot Nothing Then
             updatelist.Remove(cmd)
         End If
         updatelist.Add(cmd, valu)

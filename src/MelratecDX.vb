@@ -386,7 +386,7 @@ Public Class MelratecDX
     Sub add2ul(cmd As String, valu As String)
         updateTO = 4
 
-        If Not updatelist.Get(cmd) = Nothing Then
+        If Not updatelist.Get(cmd) Is Nothing Then
             updatelist.Remove(cmd)
         End If
         updatelist.Add(cmd, valu)

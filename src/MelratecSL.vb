@@ -114,7 +114,7 @@ Public Class MelratecSL
     ''' </summary>
     Public Sub add2ul(cmd As String, valu As String)
         updateTO = 4
-        If updatelist.Get(cmd) <> Nothing Then updatelist.Remove(cmd)
+        If updatelist.Get(cmd) IsNot Nothing Then updatelist.Remove(cmd)
         updatelist.Add(cmd, valu)
     End Sub
     Private Sub updateHNStatus(ByRef statTB As TextBox, state As Integer)

@@ -13,7 +13,7 @@ Public Class RangePro
     Public Sub add2ul(ByVal cmd As String, ByVal valu As String)
         If UpdateTimer.Enabled Then
             updateTO = 6
-            If updatelist.Get(cmd) <> Nothing Then updatelist.Remove(cmd)
+            If updatelist.Get(cmd) IsNot Nothing Then updatelist.Remove(cmd)
             updatelist.Add(cmd, valu)
         End If
     End Sub

@@ -27,7 +27,7 @@ Public Class SideWise
         updateTO = 3                                        ' Will count in 250 ms intervals
         ' NameValueCollection.Add on an existing key appends to it rather than replacing it.
         ' Removing first keeps one pending value per command, so the last edit wins.
-        If updatelist.Get(cmd) <> Nothing Then
+        If updatelist.Get(cmd) IsNot Nothing Then
             updatelist.Remove(cmd)
         End If
         updatelist.Add(cmd, valu)                               'Stores pending updates.

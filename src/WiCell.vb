@@ -145,7 +145,7 @@ Public Class WiCell
         updateTO = 3
         ' NameValueCollection.Add appends to an existing key instead of replacing it. Removing
         ' first keeps only the latest value per setting.
-        If updatelist.Get(cmd) <> Nothing Then updatelist.Remove(cmd)
+        If updatelist.Get(cmd) IsNot Nothing Then updatelist.Remove(cmd)
         updatelist.Add(cmd, valu)
 
     End Sub

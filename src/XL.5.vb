@@ -87,7 +87,7 @@ Partial Public Class XL
         End If
         updateTO = 3                            ' increase timeout if adding items to update list
         'allows any "add2ul" in the Form_load procedure to be ignored
-        If updatelist.Get(cmd) <> Nothing Then 'remove any items already in list
+        If updatelist.Get(cmd) IsNot Nothing Then 'remove any items already in list
             updatelist.Remove(cmd)
         End If
         ' Keys are device command letters and values are strings. Numeric callers rely on implicit

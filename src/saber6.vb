@@ -28,7 +28,7 @@ Public Class Saber6
         UpdateTO = 3
         ' NameValueCollection.Add joins values under an existing key with a comma, so the old
         ' entry is removed first and only the latest value is sent.
-        If Not (updatelist.Get(cmd) = Nothing) Then updatelist.Remove(cmd)
+        If Not (updatelist.Get(cmd) Is Nothing) Then updatelist.Remove(cmd)
         updatelist.Add(cmd, valu)
         Exit Sub
     End Sub

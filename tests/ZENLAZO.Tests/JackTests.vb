@@ -56,7 +56,12 @@ Public Class JackTests
         Key(f, "JackControl_KeyPress", ChrW(1))
         Assert.True(f.tc.TabPages.ContainsKey("Settings"))
 
+        ' Cancel puts back the channel the jack holds, asking once and sending nothing.
         Dim mark = link.Log().Length
+        Assert.Equal(2, Split(Answer("Cancel", Sub() f.ud_Channel.Value = 7), "changing this value").Length)
+        Assert.Equal(3D, f.ud_Channel.Value)
+        ' A cleared name is replaced by the next one, not joined to it.
+        f.tb_Name.Text = ""
         f.tb_Name.Text = "Jack 1a"
         f.udCountMode.Value = 2
         f.udScale.Value = 4000
@@ -68,11 +73,8 @@ Public Class JackTests
         For Each s In {"SET 1 Jack 1a", "SET 20 2", "SET 10 4000", "SET 300 1", "SET 210 4"}
             Assert.Contains(s, sent)
         Next
+        Assert.DoesNotContain("SET 210 7", sent)
         Assert.Contains("Name:Jack 1a", File.ReadAllText(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "FSU_Configs", "JackControl-Jack 1a.txt")))
-
-        ' Cancel puts back the channel the jack holds.
-        Answer("Cancel", Sub() f.ud_Channel.Value = 7)
-        Assert.Equal(4D, f.ud_Channel.Value)
         f.Close()
         Assert.Equal("", bt.ConnectedDevice)
     End Sub
@@ -130,6 +132,8 @@ Public Class JackTests
         Assert.Contains("00:07:80:4A:0C:01" & vbCrLf & "00:07:80:4A:0C:02", Answer("OK", Sub() Link2Fixture.CallByName2(f, "btn_show_bound_Click", Nothing, Nothing)))
 
         Dim mark = link.Log().Length
+        Assert.Equal(2, Split(Answer("Cancel", Sub() f.ud_Channel.Value = 7), "changing this value").Length)
+        Assert.Equal(3D, f.ud_Channel.Value)
         f.cb_EnableAP.Checked = False
         Assert.False(f.tb_Site.Visible)
         f.ud_no_motion_time.Value = 15
@@ -139,6 +143,7 @@ Public Class JackTests
         For Each s In {"SET 500 0", "SET 211 15000", "SET 212 4000", "GET 21", "GET 10"}
             Assert.Contains(s, sent)
         Next
+        Assert.DoesNotContain("SET 210 7", sent)
 
         ' Bind J1 from the picker; the pendant then reads its jack count again.
         mark = link.Log().Length
