@@ -7,7 +7,7 @@ Public Class wapgw
         updateTO = 4
         ' Drop any queued value for this command so only the latest edit is sent; Add alone would
         ' keep both values joined by a comma.
-        If updatelist.Get(cmd) <> vbNullString Then
+        If updatelist.Get(cmd) IsNot Nothing Then
             updatelist.Remove(cmd)
         End If
         updatelist.Add(cmd, valu)
