@@ -208,6 +208,7 @@ Public Class HB200
                     lload2.Visible = True
                     tbcload.Visible = True
                     ll2.Visible = True
+                    tbCombinedLoad.Visible = False
                     tbcload.Text = bt.doGet(31, 1500)
                 Else
                     lload2.Visible = False

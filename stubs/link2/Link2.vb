@@ -412,6 +412,7 @@ Module Link2
     ' value; any other line reads the longest key it starts with.
     Sub LettersLine(d As Device, l As String)
         Dim k As Integer
+        Dim m = d.WriteMap.Keys.Where(Function(x) l.StartsWith(x, StringComparison.Ordinal)).OrderByDescending(Function(x) x.Length).FirstOrDefault()
         If l = "?" Then
             For Each key In d.Keys
                 Say(key & "=" & ReadValue(d, key))
@@ -432,8 +433,7 @@ Module Link2
             streamName = Nothing
         ElseIf d.Values.ContainsKey(l) Then
             Say(ReadValue(d, l))
-        ElseIf d.WriteMap.Keys.Any(Function(x) l.StartsWith(x, StringComparison.Ordinal)) OrElse Char.IsUpper(l(0)) Then
-            Dim m = d.WriteMap.Keys.Where(Function(x) l.StartsWith(x, StringComparison.Ordinal)).OrderByDescending(Function(x) x.Length).FirstOrDefault()
+        ElseIf m IsNot Nothing OrElse Char.IsUpper(l(0)) Then
             Dim w = If(m Is Nothing, Char.ToLowerInvariant(l(0)) & l.Substring(1), d.WriteMap(m) & l.Substring(m.Length))
             Dim key = LongestKey(d, w)
             If key Is Nothing Then Note("!", "no key for " & l) Else Store(d, key, w.Substring(key.Length).Trim())
