@@ -446,7 +446,7 @@ Public Class ConfigWizard
                 Dim loadCmd As String = bt.GetP("n", 1500) : Rtb1.AppendText(".") : Wait(300)
                 Dim loadraw As Integer = bt.getNumericP("r") : Rtb1.AppendText(".") : Wait(300)
                 Dim rawadc As Integer = bt.getNumericP("?1") : Rtb1.AppendText(".") : Wait(300)
-                Dim devName As String = bt.getNumericP("i") : Rtb1.AppendText(".") : Wait(300)
+                Dim devName As String = bt.GetP("i", 1500) : Rtb1.AppendText(".") : Wait(300)
                 If check4FW(bt.GetP("v", 1500), "maxout") Then
                     redtext("A firmware update is available for this device.")
                 End If
@@ -659,7 +659,7 @@ Public Class ConfigWizard
                 latency = bt.getNumericP("r") : Rtb1.AppendText(".") : Wait(300)
                 rawADC = bt.getNumericP("?1") : Rtb1.AppendText(".") : Wait(300)
 
-                Dim devName As String = bt.getNumericP("i") : Rtb1.AppendText(".") : Wait(300)
+                Dim devName As String = bt.GetP("i", 1500) : Rtb1.AppendText(".") : Wait(300)
                 If check4FW(bt.GetP("v", 1500), "traffic_lite") Then
                     redtext("A firmware update is available for this device.")
                 End If

@@ -203,9 +203,11 @@ Public Class JackControl
             If response = Windows.Forms.DialogResult.OK Then
                 add2ul("210", ud_Channel.Value.ToString)
             Else
-                ' On Cancel, the channel read from the device is put back.
+                ' On Cancel, the channel read from the device is put back, in the text too, so a
+                ' typed channel still being taken in is not parsed back.
                 InitialUpdate = True
-                ud_Channel.Value = Val(bt.doGet(210, 1500))
+                ud_Channel.Text = Val(bt.doGet(210, 1500))
+                ud_Channel.Value = Val(ud_Channel.Text)
                 InitialUpdate = False
             End If
         End If

@@ -271,7 +271,8 @@ Public Class JackPendant
                 add2ul("210", ud_Channel.Value.ToString)
             Else
                 initialupdate = True
-                ud_Channel.Value = Val(bt.doGet(210, 1500))
+                ud_Channel.Text = Val(bt.doGet(210, 1500))
+                ud_Channel.Value = Val(ud_Channel.Text)
                 initialupdate = False
             End If
         End If

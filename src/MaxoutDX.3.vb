@@ -238,12 +238,12 @@ Partial Public Class MaxoutDX
             outtemp = bt.doGet(24, 1500)
             outarray = outtemp.Split(",")
             ' A reply without exactly four comma-separated fields is ignored. The email box is not
-            ' overwritten while it has focus, so typing in it is not replaced mid-edit.
+            ' overwritten while it has focus or while edits wait to be sent, so typing in it is not replaced.
             If outarray.Count = 4 Then
                 tbOlCount.Text = outarray(0)
                 tbOlSize.Text = outarray(1)
                 tbOLLast.Text = outarray(2)
-                If Not tbEmail.Focused Then
+                If Not tbEmail.Focused And updatelist.Count = 0 Then
                     tbEmail.Text = outarray(3)
                 End If
             End If

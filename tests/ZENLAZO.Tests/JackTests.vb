@@ -60,6 +60,13 @@ Public Class JackTests
         Dim mark = link.Log().Length
         Assert.Equal(2, Split(Answer("Cancel", Sub() f.ud_Channel.Value = 7), "changing this value").Length)
         Assert.Equal(3D, f.ud_Channel.Value)
+        ' So does Cancel on a typed channel (the box cleared, then 9), taken in as the focus leaves.
+        Dim typed = f.ud_Channel.Controls.OfType(Of TextBox).First()
+        typed.Text = ""
+        typed.Text = "9"
+        Answer("Cancel", Sub() Link2Fixture.CallByName2(f.ud_Channel, "OnLostFocus", EventArgs.Empty))
+        Assert.Equal("3", f.ud_Channel.Text)
+        Assert.Equal(3D, f.ud_Channel.Value)
         ' A cleared name is replaced by the next one, not joined to it.
         f.tb_Name.Text = ""
         f.tb_Name.Text = "Jack 1a"

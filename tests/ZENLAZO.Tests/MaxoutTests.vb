@@ -105,9 +105,9 @@ Public Class MaxoutTests
         f.cbSumming.Checked = True
         f.rbQlink.Checked = True
         f.tbEmail.Text = "crane@site.example"
-        f.craneid.Text = "MAXOUT-2"
+        f.craneid.Text = "Unconfigured"
         Dim log = LogFor(mark, "] I", 20)
-        For Each l In {"O1105", "O6250", "W1", "X1500", "P1", "H1", "U@crane@site.example", "IMAXOUT-2"}
+        For Each l In {"O1105", "O6250", "W1", "X1500", "P1", "H1", "U@crane@site.example", "IUnconfigured"}
             Assert.Contains("] " & l, log)
         Next
         mark = link.Log().Length
@@ -137,6 +137,7 @@ Public Class MaxoutTests
         LogFor(mark, "] H3", 20)
         Link2Fixture.CallByName2(f, "pbCheckit_Click", f, EventArgs.Empty)
         Assert.Contains("Checking HoistNet Settings", MyProject.Forms.ConfigWizard.Rtb1.Text)
+        Assert.Contains("You have not assigned a unique name", MyProject.Forms.ConfigWizard.Rtb1.Text)
         Assert.Contains("Run finished", MyProject.Forms.ConfigWizard.Rtb1.Text)
         MyProject.Forms.ConfigWizard.Close()
         mark = link.Log().Length
@@ -161,7 +162,15 @@ Public Class MaxoutTests
         Assert.Equal("disconnected", f.tbHoistNet1Status.Text)
         Assert.Equal({"4", "6100", "5000"}, {f.tbOlCount.Text, f.tbOlSize.Text, f.tbOLLast.Text})
 
+        ' The edits are made two ticks after the form last read register 24 (each tick reads 73),
+        ' so the next read comes while they wait to be sent.
         Dim mark = link.Log().Length
+        LogFor(mark, "GET 24")
+        Dim read24 = link.Log().LastIndexOf("GET 24")
+        Do
+            utility_functions.Wait(50)
+        Loop Until Split(link.Log().Substring(read24), "GET 73").Length > 2
+        mark = link.Log().Length
         f.tbzone1.Text = "4000"
         f.tbzone2c.Text = "7500"
         f.cbzone1h2.Checked = True
@@ -176,11 +185,13 @@ Public Class MaxoutTests
         f.Activate()
         f.tbEmail.Focus()
         f.tbEmail.Text = "dx@site.example"
+        f.tb_Equipment_ID.Focus()
         f.tb_Equipment_ID.Text = "MX-GANTRY2"
         Dim log = LogFor(mark, "SET 102 1")
         For Each l In {"40 4000", "61 7500", "81 3", "74 1", "80 5", "18 1", "23 1", "46 9500", "66 2500", "69 2", "51 1", "25 dx@site.example", "1 MX-GANTRY2"}
             Assert.Contains("] SET " & l & vbLf, log)
         Next
+        Assert.Equal("dx@site.example", f.tbEmail.Text)
         utility_functions.Wait(1500)
         Assert.Equal(Drawing.Color.Red, f.tbzone1.BackColor)
         Assert.Equal("5000lb", f.tlload.Text)
