@@ -290,17 +290,18 @@ Public Class AirWay
                 ' The file is saved before sending, so it holds the form's values whether or not
                 ' the unit accepts them.
                 config2file()
-                For i As Integer = 0 To updatelist.Count - 1
+                Dim sendlist As New System.Collections.Specialized.NameValueCollection(updatelist)
+                updatelist.Clear()
+                For i As Integer = 0 To sendlist.Count - 1
                     Me.Text = "AirWay..."
                     Application.DoEvents()
                     ' Keys and values are paired by position.
-                    st = updatelist.Keys.Item(i).ToString
-                    param = updatelist.Item(i).ToString
+                    st = sendlist.Keys.Item(i).ToString
+                    param = sendlist.Item(i).ToString
                     bt.SetP(st, param)
                     wait(1000)
                     Me.Text = "AirWay"
                 Next
-                updatelist.Clear()
             End If
         End If
 
