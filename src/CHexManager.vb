@@ -51,6 +51,7 @@ Public Class CHexManager
     Public Function LoadHexFile(ByVal path As String) As Boolean
         HexFilePath = path
         Try
+            CloseHexFile()
             HexFilePtr = New IO.StreamReader(HexFilePath)
 
         Catch
@@ -84,6 +85,10 @@ Public Class CHexManager
         Return len
 
     End Function
+
+    Public Sub CloseHexFile()
+        If HexFilePtr IsNot Nothing Then HexFilePtr.Close()
+    End Sub
 
     Public Function ResetHexFilePointer() As Boolean
         Try
@@ -119,7 +124,7 @@ Public Class CHexManager
         Dim HexRec(255) As Byte
         Dim HexRecord As T_HEX_RECORD = New T_HEX_RECORD
         Dim VFA As Int32
-        Dim VA As Integer
+        Dim VA As UInt64
 
         For VFA = 0 To UBound(VirtualFlash)
             ' Bytes the hex file never writes stay 0xFF, the erased-flash value, and are included
@@ -143,7 +148,7 @@ Public Class CHexManager
                 'PIC32 related
                 Case DATA_RECORD
                     'Get the hex record address field
-                    HexRecord.Address = ((((HexRec(1) << 8) And &HFF00) Or (HexRec(2) And &HFF)) And &HFFFF)
+                    HexRecord.Address = ((((CInt(HexRec(1)) << 8) And &HFF00) Or (HexRec(2) And &HFF)) And &HFFFF)
                     'Add the hex record address field with the negative extended record value
 
                     HexRecord.Address = HexRecord.Address + HexRecord.ExtLinAddress + HexRecord.ExtSegAddress
@@ -170,11 +175,11 @@ Public Class CHexManager
                 ' Segment and linear bases clear each other, so only the most recent one applies.
                 Case EXT_SEG_ADRS_RECORD
                     'PIC32 related
-                    HexRecord.ExtSegAddress = ((((HexRecord.Data(0) << 16) And &HFF0000) Or ((HexRecord.Data(1) << 8) And &HFF00)) And &HFFFFFFFFUL)
+                    HexRecord.ExtSegAddress = (((CUInt(HexRecord.Data(0)) << 12) Or (CUInt(HexRecord.Data(1)) << 4)) And &HFFFFFFFFUL)
                     HexRecord.ExtLinAddress = 0
                 Case EXT_LIN_ADRS_RECORD
                     'PIC32 related
-                    HexRecord.ExtLinAddress = ((((HexRecord.Data(0) << 24) And &HFF000000) Or ((HexRecord.Data(1) << 16) And &HFF0000)) And &HFFFFFFFFUL)
+                    HexRecord.ExtLinAddress = (((CUInt(HexRecord.Data(0)) << 24) Or (CUInt(HexRecord.Data(1)) << 16)) And &HFFFFFFFFUL)
                     HexRecord.ExtSegAddress = 0
                 ' End-of-file and any other record type reset both bases.
                 Case Else
@@ -182,7 +187,7 @@ Public Class CHexManager
                     HexRecord.ExtLinAddress = 0
             End Select
             ' old x86 related
-            HexRecLen = GetNextHexRecord(HexRec, (HexRecord.ExtSegAddress + HexRecord.ExtLinAddress), &HFF)
+            HexRecLen = GetNextHexRecord(HexRec, 0, &HFF)
 
 
         End While
@@ -191,11 +196,11 @@ Public Class CHexManager
         HexRecord.MinAddress -= HexRecord.MinAddress Mod &H4
         ' For example, MinAddress 0x9D000102 drops to 0x9D000100, and MaxAddress 0x9D000106 rises
         ' to 0x9D000108.
-        HexRecord.MaxAddress += HexRecord.MaxAddress Mod &H4
+        HexRecord.MaxAddress += (&H4 - HexRecord.MaxAddress Mod &H4) Mod &H4
         'Return the length of the program memory
         ProgLen = (HexRecord.MaxAddress - HexRecord.MinAddress)
         'Return the min address, so it will be program gpamStartAddress
-        StartAdress = CInt(HexRecord.MinAddress)
+        StartAdress = BitConverter.ToInt32(BitConverter.GetBytes(CUInt(HexRecord.MinAddress)), 0)
         VFA = PA_TO_VFA(HexRecord.MinAddress)
         ' The CRC covers ProgLen bytes starting at MinAddress's offset in the image.
         crc = CalculateCrc(VirtualFlash, VFA, ProgLen)

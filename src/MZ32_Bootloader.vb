@@ -434,11 +434,13 @@ Public Class MZ32_Bootloader
     End Function
 
     ''' <summary>
-    ''' Ends the comms thread so it no longer reads the port; the port itself stays open.
+    ''' Ends the comms thread so it no longer reads the port, and closes the hex file; the port
+    ''' itself stays open.
     ''' </summary>
     Public Sub ClosePort()
         ExitThread = True
         cthrd.Join()
+        HexManager.CloseHexFile()
     End Sub
 
     ''' <summary>

@@ -117,8 +117,8 @@ Public Class FirmwareTests
     <Fact>
     Public Sub AnMz32UpdateTheDeviceStopsAcknowledgingTimesOutAndFails()
         For Each recs In {Records(2), Records(15, &H200FF)}
-            ' A version of its own each time: the failed update leaves its .hex open.
-            Dim texts = Flash("Hoist-SL", "MelratecSL", If(recs.Count > 8, "99.3", "99.2"), "1.1", recs, False)
+            ' The same version each time: the failed update has closed its .hex.
+            Dim texts = Flash("Hoist-SL", "MelratecSL", "99.2", "1.1", recs, False)
             Assert.Contains("Timeout", texts)
             Assert.Contains("An error occured", texts)
             Assert.DoesNotContain("You should power cycle the device", texts)
