@@ -108,13 +108,15 @@ Public Class CheckPoint
                 Utility_Functions.Wait(100)
                 Utility_Functions.Wait(100)
                 Utility_Functions.Wait(100)
-                For i As Integer = 0 To (updatelist.Count - 1) Step 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
-                    Dim cmd As String = updatelist.Keys(i).ToString()
-                    Dim valu As String = updatelist.Item(i).ToString()
+                    If updatelist.Count = 0 Then Exit Do
+                    Dim cmd As String = updatelist.Keys(0).ToString()
+                    Dim valu As String = updatelist.Item(0).ToString()
+                    updatelist.Remove(cmd)
                     bt.SetP(cmd, valu)
                     Utility_Functions.Wait(100)
-                Next
+                Loop
                 updatelist.Clear()
                 pblink.Visible = False
             End If
@@ -177,10 +179,10 @@ Public Class CheckPoint
         Utility_Functions.Wait(200)
         bt.SetP("<unlock>", "")
         Utility_Functions.Wait(200)
-        ' The unit is set one second ahead of the PC clock. In a custom format, "/" and ":" become
-        ' the current culture's date and time separators.
+        ' The unit is set one second ahead of the PC clock. With the invariant culture, "/" and ":"
+        ' are sent as written.
         newtime = Now.AddSeconds(1)
-        bt.SetP("Y", newtime.ToString("dd/MM/yy HH:mm:ss"))
+        bt.SetP("Y", newtime.ToString("dd/MM/yy HH:mm:ss", Globalization.CultureInfo.InvariantCulture))
         Utility_Functions.Wait(300)
         updateTimer.Enabled = True
     End Sub
