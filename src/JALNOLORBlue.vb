@@ -98,7 +98,7 @@ Public Class JALNOLORBlue
                                 ' test4dongle has left PortName and the 230400 rate set, so this
                                 ' reopens the same port.
                                 sport.Open()
-                                Hangup()
+                                Hangup(True)
                                 sport.Close()
                                 If test4dongle(port) Then
                                     portID = "COM" & port
@@ -128,6 +128,7 @@ Public Class JALNOLORBlue
         Try
             sport.Open()
         Catch ex As Exception
+            If Not sport.IsOpen Then Return False
         End Try
         sport.DiscardInBuffer()
         sport.ReadTimeout = 500
@@ -382,6 +383,7 @@ Public Class JALNOLORBlue
         End Try
     End Sub
     Public Function Hangup(Optional ByVal NoReally As Boolean = False) As Boolean
+        If Not sport.IsOpen Then Return False
         Dim cs As Cursor = Cursor.Current
         Cursor.Current = Cursors.WaitCursor
         ' With no connected device and NoReally False, nothing is sent.
@@ -446,7 +448,7 @@ Public Class JALNOLORBlue
         End While
         ' Five reads without "@" count as one failure. errCnt is reset only by a reply containing
         ' "=", so eleven failures in a row close the active form and end the app.
-        If cntr > 4 Then
+        If Not response.Contains("@") Then
             errCnt += 1
             ' repeated error - drop the connection
             If errCnt > 10 Then
