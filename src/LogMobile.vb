@@ -128,18 +128,19 @@ Public Class LogMobile
                 Dim x As Integer
                 Dim cmd As String
                 Dim valu As String
-                For x = 0 To updatelist.Count - 1
+                Dim sets As New Collections.Specialized.NameValueCollection(updatelist)
+                updatelist.Clear()
+                For x = 0 To sets.Count - 1
                     Me.Text = "MelratecMC..."
                     Application.DoEvents()
-                    cmd = updatelist.Keys(x).ToString
-                    valu = updatelist(x).ToString ' String representation of the value
+                    cmd = sets.Keys(x).ToString
+                    valu = sets(x).ToString ' String representation of the value
 
                     bt.doSet(cmd, valu)
                     Wait(100)
                     Wait(100)
                     Me.Text = "MelratecMC"
                 Next x
-                updatelist.Clear()
             End If
         End If
     End Sub
@@ -205,6 +206,7 @@ Public Class LogMobile
             numrecs = bt.doGetNum(30) ' get the number of records to be put in the file
             If (numrecs < 0) Then
                 MsgBox("Error fetching number of records to upload!", MsgBoxStyle.Exclamation, "Upload Error")
+                updateTimer.Enabled = True
                 Exit Sub
             End If
 
