@@ -27,7 +27,7 @@ Public Class MZ32_Bootloader
     ''' TxPacket holds the escaped frame. Escaping can double the length of Buff's content, plus the
     ''' two frame markers.
     ''' </summary>
-    Private TxPacket(1000) As Byte
+    Private TxPacket(2003) As Byte
     Private TxPacketLen As UInt16
 
     Private RxData(255) As Byte
@@ -101,8 +101,7 @@ Public Class MZ32_Bootloader
         Dim intBuffLen As UInt16
 
         If (Me.sp1.IsOpen) Then
-            ' A time-out is handled here too when no byte is waiting (the read then returns 0).
-            If (Me.sp1.BytesToRead <> 0) Or NoResponseFromDevice Then
+            If (Me.sp1.BytesToRead <> 0) Then
                 'read data from I/O port
                 intBuffLen = readport(RxBuff, UBound(RxBuff) - 10)
 
@@ -117,16 +116,16 @@ Public Class MZ32_Bootloader
 
                     'handle response
                     HandleResponse()
-                Else
-                    'check if response from device timed-out
-                    If (NoResponseFromDevice = True) Then
-                        NoResponseFromDevice = False
-                        RxFrameValid = False
-
-                        'handle time-out
-                        HandleNoResponse()
-                    End If
                 End If
+            End If
+
+            'check if response from device timed-out
+            If (NoResponseFromDevice = True) Then
+                NoResponseFromDevice = False
+                RxFrameValid = False
+
+                'handle time-out
+                HandleNoResponse()
             End If
         End If
     End Sub
@@ -255,7 +254,7 @@ Public Class MZ32_Bootloader
                         writeport(TxPacket, TxPacketLen)
                         RetryCount -= 1
                     End If
-                Else
+                ElseIf (TimeOut < (Now.Ticks / 10000)) Then
                     ' This is set only after every retry has been sent without a valid reply.
                     NoResponseFromDevice = True
                     TxState = FIRST_TRY
@@ -285,6 +284,7 @@ Public Class MZ32_Bootloader
         ' UBound(Buff) - 5 to leave room for the CRC, and a record that returns 0 adds nothing.
         HexLines = CUInt(10)
 
+        StopTxRetries()
         index = 0
         TxPacketLen = 0
 
@@ -294,21 +294,18 @@ Public Class MZ32_Bootloader
             Case MZ32_GET_VERSION
                 Buff(index) = cmd
                 index += 1
-                RetryCount = Retries
                 VerStr = ""
                 MaxRetry = Retries
                 TxRetryDelay = DelayInMs
             Case MZ32_ERASE_FLASH
                 Buff(index) = cmd
                 index += 1
-                RetryCount = Retries
                 MaxRetry = Retries
                 TxRetryDelay = DelayInMs
             Case MZ32_CHK_MCLR
                 Buff(index) = cmd
                 index += 1
                 ' The MCLR check gets a single 10 ms attempt whatever the caller passes.
-                RetryCount = 1
                 MaxRetry = 1
                 TxRetryDelay = 10
             Case MZ32_WRITE_FLASH
@@ -331,7 +328,6 @@ Public Class MZ32_Bootloader
                     HexLines -= 1
                 Loop
 
-                RetryCount = Retries
                 MaxRetry = Retries
                 TxRetryDelay = DelayInMs
 
@@ -340,32 +336,30 @@ Public Class MZ32_Bootloader
                 index += 1
                 HexManager.VerifyFlash(Field1, Field2, crc)
 
-                Buff(index) = CByte(Field1)
-                Buff(index) = CByte(Field1 >> 8)
+                Buff(index) = CByte(Field1 And &HFF)
                 index += 1
-                Buff(index) = CByte(Field1 >> 16)
+                Buff(index) = CByte((Field1 >> 8) And &HFF)
                 index += 1
-                Buff(index) = CByte(Field1 >> 24)
+                Buff(index) = CByte((Field1 >> 16) And &HFF)
+                index += 1
+                Buff(index) = CByte((Field1 >> 24) And &HFF)
                 index += 1
 
-                Buff(index) = CByte(Field2)
+                Buff(index) = CByte(Field2 And &HFF)
                 index += 1
-                Buff(index) = CByte(Field2 >> 8)
+                Buff(index) = CByte((Field2 >> 8) And &HFF)
                 index += 1
-                Buff(index) = CByte(Field2 >> 16)
+                Buff(index) = CByte((Field2 >> 16) And &HFF)
                 index += 1
-                Buff(index) = CByte(Field2 >> 24)
+                Buff(index) = CByte((Field2 >> 24) And &HFF)
                 index += 1
 
                 Buff(index) = CByte(crc And &HFF)
                 index += 1
                 Buff(index) = CByte(crc >> 8)
+                index += 1
 
-                If ((RetryCount = Retries) Or (Retries = 1)) Then
-                    MaxRetry = 1
-                Else
-                    MaxRetry = 0
-                End If
+                MaxRetry = Retries
                 TxRetryDelay = DelayInMs
 
             Case Else
@@ -399,6 +393,7 @@ Public Class MZ32_Bootloader
 
         TxPacket(TxPacketLen) = (EOT)
         TxPacketLen += 1
+        RetryCount = MaxRetry
         Return True
     End Function
 
@@ -409,7 +404,9 @@ Public Class MZ32_Bootloader
             Case MZ32_GET_VERSION, MZ32_ERASE_FLASH, MZ32_VERIFY_FLASH, MZ32_CHK_MCLR
                 ' Shows the retries still left as a share of MaxRetry: 3 of 5 gives 60. It is read
                 ' from another thread while the comms thread changes these values.
-                GetProgress = (100 * RetryCount) / MaxRetry
+                If (MaxRetry > 0) Then
+                    GetProgress = (100 * RetryCount) / MaxRetry
+                End If
             Case MZ32_WRITE_FLASH
                 GetProgress = (100 * HexManager.HexCurrLineNo) / HexManager.HexTotalLines
         End Select
