@@ -56,6 +56,7 @@ Partial Public Class MaxoutDX
         Try
             loadint = bt.doGetNum(49)
         Catch
+            loadint = lastInput
         Finally
             ' Zone colours and current limits are rebuilt only when the active input changes.
             ' rbNC_CheckedChanged sets lastInput to 33 to force a rebuild unless the device
@@ -417,6 +418,7 @@ Partial Public Class MaxoutDX
                 End If
             End If
             filterLoad(bt.doGetNum(11), True)
+            updateTimer.Enabled = True
             Exit Sub
         End If
         Cursor = Cursors.WaitCursor
@@ -426,6 +428,7 @@ Partial Public Class MaxoutDX
             If av < -100000 Then
                 MsgBox("The Melratec is indicating a large negative load. Please check the load sensor connection and re zero.", MsgBoxStyle.Exclamation, "There was a problem")
                 Cursor = Cursors.Default
+                updateTimer.Enabled = True
                 Exit Sub
             End If
             Wait(100)
@@ -467,6 +470,7 @@ Partial Public Class MaxoutDX
                 End If
             End If
             filterLoad(bt.doGetNum(11), True)
+            updateTimer.Enabled = True
             Exit Sub
         End If
         If MsgBox("You may be about to do something stupid!" & vbCrLf & _
@@ -507,6 +511,8 @@ Partial Public Class MaxoutDX
             End Try
             filterLoad(bt.doGetNum(11), True)
             Cursor = Cursors.Default
+            updateTimer.Enabled = True
+        Else
             updateTimer.Enabled = True
         End If
     End Sub
@@ -575,6 +581,7 @@ Partial Public Class MaxoutDX
         Dim temp As New dxBind(tbHoistNet1, 70)
         updateTimer.Enabled = False
         temp.ShowDialog()
+        temp.Dispose()
         ' Polling stays off for a further second after the bind dialog closes.
         Wait(1000)
         updateTimer.Enabled = True
@@ -583,6 +590,7 @@ Partial Public Class MaxoutDX
         Dim temp As New dxBind(tbHoistNet2, 71)
         updateTimer.Enabled = False
         temp.ShowDialog()
+        temp.Dispose()
         Wait(1000)
         updateTimer.Enabled = True
     End Sub

@@ -203,6 +203,10 @@ Public Class MaxoutTests
         log = link.Log().Substring(mark)
         Assert.Contains("] SET 14 250.000" & vbLf, log)
         Assert.Contains("] SET 15 450000" & vbLf, log)
+        ' Answering No to the calibration warning leaves polling on.
+        Answer("No")
+        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
+        Assert.True(f.updateTimer.Enabled)
 
         mark = link.Log().Length
         Answer("Yes", "OK", "OK", "OK", "OK")
