@@ -40,6 +40,8 @@ Public Class PickJackController
         ' BIND is enabled only for a selected row whose text does not contain "Error".
         If ListBox1.SelectedItem <> Nothing Then
             OK_Button.Enabled = (ListBox1.SelectedItem <> Nothing) And Not ListBox1.SelectedItem.ToString.Contains("Error")
+        Else
+            OK_Button.Enabled = False
         End If
 
     End Sub
@@ -58,9 +60,6 @@ Public Class PickJackController
         Dim sam As String = ""
         errors = 0
         added = 0
-        ' The count is reset here, so JacksBound is refilled from index 0.
-        JackPendant.NumJacksBound = 0
-        Dim i As Integer
         ' More than twelve selected aborts before anything is sent.
         If ListBox1.SelectedItems().Count > 12 Then
             MessageBox.Show("Please select 12 or less Jacks, binding aborted", "Too many Jacks selected", MessageBoxButtons.OK)
@@ -70,17 +69,13 @@ Public Class PickJackController
             If AppActiveForm = "JackPendant" Then
                 JackPendant.UpdateTimer.Enabled = False
                 If bt.doSet(400, "1") Then
+                    ' The count is reset here, so JacksBound is refilled from index 0.
+                    JackPendant.NumJacksBound = 0
                     For Each index In ListBox1.SelectedIndices
                         s = ListBox1.Items(index).ToString
-                        ' The first radio entry containing the row text supplies the address. If
-                        ' none matches, BTaddy keeps its previous value.
-                        For i = 0 To bt.radios.Count - 1
-                            sam = bt.radios.Item(i)
-                            If (sam.Contains(s)) Then
-                                BTaddy = GetBTAddress(sam)
-                                Exit For
-                            End If
-                        Next
+                        ' The radio entry recorded for this row in Jacks supplies the address.
+                        sam = bt.radios.Item(CInt(Jacks(index)))
+                        BTaddy = GetBTAddress(sam)
                         ' A failed 401 is retried once after 500 ms. Each success waits 200 ms
                         ' before the next jack.
                         Success = bt.doSet(401, BTaddy)
