@@ -46,31 +46,35 @@ Public NotInheritable Class SplashScreen1
         Dim thisVer As String = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor
         Dim sDesc As String
         sDesc = ""
-        Dim currentVer, myVer As Single
+        Dim currentVer, myVer As Version
         Dim rssReader As New XmlTextReader("http://obretia.example/fsu_version.xml")
-        rssReader.DtdProcessing = DtdProcessing.Ignore
-        While rssReader.Read()
-            If rssReader.Name = "FSUVER" Then
-                rssReader.Read()
-                ' Without an FSUVER element, thisVer keeps the local version and no message is
-                ' shown.
-                thisVer = rssReader.Value
-                rssReader.Read()
-            End If
-            If rssReader.Name = "DESCRIPTION" Then
-                rssReader.Read()
-                sDesc = rssReader.Value
-                rssReader.Read()
-            End If
-        End While
+        Try
+            rssReader.DtdProcessing = DtdProcessing.Ignore
+            While rssReader.Read()
+                If rssReader.Name = "FSUVER" Then
+                    rssReader.Read()
+                    ' Without an FSUVER element, thisVer keeps the local version and no message is
+                    ' shown.
+                    thisVer = rssReader.Value
+                    rssReader.Read()
+                End If
+                If rssReader.Name = "DESCRIPTION" Then
+                    rssReader.Read()
+                    sDesc = rssReader.Value
+                    rssReader.Read()
+                End If
+            End While
+        Finally
+            rssReader.Close()
+        End Try
 
         Try
-            currentVer = CType(thisVer, Single)
-            ' Minor counts as tenths, e.g. 2.3 gives 2.3.
-            myVer = My.Application.Info.Version.Major + (My.Application.Info.Version.Minor / 10)
+            currentVer = New Version(thisVer.Trim())
+            ' Major and minor are compared as separate numbers, e.g. 2.15 is newer than 2.9.
+            myVer = New Version(My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
 
-            ' Only a release at least one tenth newer is reported, e.g. 2.4 against 2.3.
-            If currentVer - myVer > 0.09 Then
+            ' Only a newer release is reported, e.g. 2.4 against 2.3.
+            If currentVer.CompareTo(myVer) > 0 Then
                 MsgBox("A new version of this software ( v" & thisVer & ") is available." & vbCrLf & "Release notes:" & vbCrLf & sDesc & vbCrLf & vbCrLf & "You should visit http://www.obretia.example", MsgBoxStyle.Information, "Out of Date")
             End If
         Catch ex As Exception
