@@ -374,17 +374,19 @@ Public Class Traffic_Lite
             If UpdateTO = 0 Then
                 Wait(1000)
                 config2file()
-                For ix = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Me.Text = "TrafficLite..."
                     System.Windows.Forms.Application.DoEvents()
+                    If updatelist.Count = 0 Then Exit Do
                     ' first extract the keys from the name/value pairs
                     ' commands in updatelist
-                    s = updatelist.Keys(ix).ToString
-                    strToSend = updatelist(ix).ToString
+                    s = updatelist.Keys(0).ToString
+                    strToSend = updatelist(0).ToString
+                    updatelist.Remove(s)
                     bt.SetP(s, strToSend)
                     Wait(1000)
                     Me.Text = "TrafficLite"
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If
@@ -592,7 +594,14 @@ Public Class Traffic_Lite
             TopLevelControl.Cursor = Cursors.WaitCursor
             ' The load is held in tenths of a ton. Above 30000 (3000 t) it is rejected, and below
             ' 3 (0.3 t) it is rejected further down.
-            calx = CDbl(cload) * 10
+            Try
+                calx = CDbl(cload) * 10
+            Catch ex As System.Exception
+                TopLevelControl.Cursor = Cursors.Default
+                MsgBox("Sorry, couldn't make sense of " & cload & ", try again and enter the load in tons", MsgBoxStyle.Exclamation)
+                UpdateTimer.Enabled = True
+                Exit Sub
+            End Try
             If calx > 30000 Then
                 TopLevelControl.Cursor = Cursors.Default
                 MsgBox("Either this is the worlds biggest crane or you mistyped the load on the hook!", MsgBoxStyle.Exclamation)

@@ -403,8 +403,18 @@ Public Class HiBeamTests
         f.tbOl4.Text = "9.5"
         f.cb_invert3.Checked = True
         f.rbRemote.Checked = True
-        utility_functions.Wait(12000)
-        InOrder(m, "ITL-DOCK2", "O495", "W31", "H3")
+        ' An edit made while the queue goes out is sent too.
+        Dim t As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler t.Tick, Sub()
+                               If Not link.Log().Substring(m).Contains("ITL-DOCK2") Then Return
+                               t.Stop()
+                               f.tbOl1.Text = "3"
+                           End Sub
+        Dim until = Now.AddSeconds(30)
+        Do
+            utility_functions.Wait(200)
+        Loop Until link.Log().Substring(m).Contains("O130") OrElse Now > until
+        InOrder(m, "ITL-DOCK2", "O495", "W31", "H3", "O130")
         m = Mark()
         Answering({"OK:HiBeam Bay1"}, Sub() Handler(f, "bPickLogger_Click"))
         InOrder(m, "M", "N?1", "M" & Bay1)
@@ -438,6 +448,9 @@ Public Class HiBeamTests
         Dim m = Mark()
         Answering({"OK:5"}, Sub() Handler(f, "bcal_Click"))
         InOrder(m, "r", "C100")
+        ' A load that is not a number is refused, and polling goes on.
+        Assert.Contains("couldn't make sense of 5t", Answering({"OK:5t", "OK"}, Sub() Handler(f, "bcal_Click")))
+        Assert.True(f.UpdateTimer.Enabled)
         m = Mark()
         Answering({"Yes"}, Sub() Handler(f, "bReset_Click"))
         utility_functions.Wait(4000)
