@@ -443,6 +443,7 @@ Partial Public Class XL
         Dim mystr As String
         Dim lz, num As Integer
         Dim nv, load As Double
+        Dim tries As Integer
 
 
         updateTimer.Enabled = False
@@ -453,7 +454,14 @@ Partial Public Class XL
             Me.TopLevelControl.Cursor = Cursors.WaitCursor
             ' Tonnes are converted to tenths. The upper limit of 30000 is 3000 t, and anything
             ' below 2 (0.2 t) is refused.
-            load = CDbl(mystr) * 10
+            Try
+                load = CDbl(mystr) * 10
+            Catch ex As InvalidCastException
+                Me.TopLevelControl.Cursor = Cursors.Default
+                updateTimer.Enabled = True
+                Microsoft.VisualBasic.MsgBox(mystr & " is not a valid load.", MsgBoxStyle.Exclamation)
+                Return False
+            End Try
             If load > 30000 Then
                 Me.TopLevelControl.Cursor = Cursors.Default
                 Microsoft.VisualBasic.MsgBox("Either this is the worlds biggest crane or you mistyped the load on the hook!", MsgBoxStyle.Exclamation)
@@ -473,31 +481,38 @@ Partial Public Class XL
             bt.KeepAlive()
             Wait(100)
             bt.Flush()
-            ' This repeats until getNumericP returns a non-negative zero value for hook 1.
+            ' This repeats until getNumericP returns a non-negative zero value for hook 1, or the
+            ' attempts run out.
+            tries = 0
             Do
                 bt.KeepAlive()
                 Wait(100)
                 z1 = bt.getNumericP("z1")
                 Wait(100)
-            Loop Until z1 >= 0
+                tries += 1
+            Loop Until z1 >= 0 Or tries >= 5
             If z1 < 0 Then
                 Microsoft.VisualBasic.MsgBox("The MelratecXL didn't respond to a command. Retry then power cycle if it fails a second time.", MsgBoxStyle.Exclamation, "That's odd!")
                 Me.TopLevelControl.Cursor = Cursors.Default
+                updateTimer.Enabled = True
                 Return False
             End If
             Wait(100)
             bt.Flush()
             ' Both zeros are re-read from the unit so that the span is measured against the zero
             ' the unit actually holds.
+            tries = 0
             Do
                 bt.KeepAlive()
                 Wait(100)
                 z2 = bt.getNumericP("z2")
                 Wait(100)
-            Loop Until z2 >= 0
+                tries += 1
+            Loop Until z2 >= 0 Or tries >= 5
             If z2 < 0 Then
                 Microsoft.VisualBasic.MsgBox("The MelratecXL didn't respond to a command. Retry then power cycle if it fails a second time.", MsgBoxStyle.Exclamation, "That's odd!")
                 Me.TopLevelControl.Cursor = Cursors.Default
+                updateTimer.Enabled = True
                 Return False
             End If
             Wait(100)
