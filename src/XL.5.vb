@@ -73,10 +73,15 @@ Partial Public Class XL
                 Exit Sub
             End Try
 
-            Stream2Disk(s, "u")  ' was "P4,*"
-
-            s.Close()
-            Me.TopLevelControl.Cursor = Cursors.Default
+            Try
+                Stream2Disk(s, "u")  ' was "P4,*"
+            Catch ex As Exception
+                MsgBox("There was a problem reading the log from the unit", MsgBoxStyle.Exclamation, "A problem")
+            Finally
+                pbar.Visible = False
+                s.Close()
+                Me.TopLevelControl.Cursor = Cursors.Default
+            End Try
         End If
         updateTimer.Enabled = True
     End Sub
