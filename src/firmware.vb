@@ -90,6 +90,7 @@ Public Class firmware
             sr = New StreamReader(filename.Text)
         Catch
             MsgBox("Unable to open firmware file")
+            Thread.CurrentThread.Priority = ThreadPriority.Normal
             Me.TopLevelControl.Cursor = Cursors.Default
             pb.Visible = False
             warn1.Visible = False
@@ -128,6 +129,7 @@ Public Class firmware
 
         If num > 8 Then
             MsgBox("Error connecting to device")
+            sr.Close()
             pb.Visible = False
             warn1.Visible = False
             warn2.Visible = False
@@ -207,6 +209,7 @@ Public Class firmware
         Else
             Me.TopLevelControl.Cursor = Cursors.Default
             MsgBox("Unable to begin update. Reset logger.")
+            sr.Close()
             pb.Visible = False
             warn1.Visible = False
             warn2.Visible = False
