@@ -46,6 +46,7 @@ Module multipointCal
             Next
         Catch ex As Exception
             MsgBox("error:" & ex.Message)
+            Return False
         End Try
 
         ' For example, samples summing to 70000 average 3500.0.
@@ -78,8 +79,8 @@ Module multipointCal
             'insert the point in the list in numerical order
             frig = 0
             ' This branch runs only when all ten slots are in use. It overwrites the first point
-            ' that is not below the new average.
-            Do While (averaged > localmptcal.Item(frig).point) And (frig < 10) And (localmptcal.Item(frig).point > 0)
+            ' that is not below the new average, or the last point if every point is below it.
+            Do While (frig < 9) AndAlso (averaged > localmptcal.Item(frig).point) AndAlso (localmptcal.Item(frig).point > 0)
                 frig = frig + 1
             Loop
 
