@@ -172,7 +172,7 @@ Public Class rocket
 
         For ix As Integer = 0 To logSize - 1
             ' KML wants longitude, latitude, altitude in that order.
-            s.WriteLine(CStr(lonlog(ix)) & "," & CStr(latLog(ix)) & "," & CStr(altlog(ix)))
+            s.WriteLine(lonlog(ix).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & latLog(ix).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & altlog(ix).ToString(System.Globalization.CultureInfo.InvariantCulture))
         Next
 
         s.WriteLine("    </coordinates>")
@@ -216,9 +216,9 @@ Public Class rocket
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         ' The link uses the last fix, which is zero before any lock.
         Dim url As String = "http://www.google.com/maps/place/" + lat.ToString("0.000000") + "," + lon.ToString("0.000000")
+        Dim Sml As New Net.Mail.SmtpClient
+        Dim Msg As Net.Mail.MailMessage = Nothing
         Try
-            Dim Sml As New Net.Mail.SmtpClient
-            Dim Msg As New Net.Mail.MailMessage
 
             Sml.Credentials = New System.Net.NetworkCredential("MAIL_USER_PLACEHOLDER", "MAIL_PASSWORD_PLACEHOLDER")
 
@@ -238,6 +238,9 @@ Public Class rocket
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            If Msg IsNot Nothing Then Msg.Dispose()
+            Sml.Dispose()
         End Try
 
     End Sub
