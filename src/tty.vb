@@ -7,13 +7,15 @@ Public Class tty
     End Sub
 
     ''' <summary>
-    ''' Stops the timer while reading, so ticks cannot overlap; one byte is shown per tick.
+    ''' Stops the timer while reading, so ticks cannot overlap; all waiting bytes are shown per tick.
     ''' </summary>
     Private Sub t1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t1.Tick
         t1.Enabled = False
         If (bt.sport.BytesToRead = 0) Then GoTo ende
-        Dim v As Integer = bt.sport.ReadByte()
-        tb.Text &= Chr(v)
+        Do While (bt.sport.BytesToRead > 0)
+            Dim v As Integer = bt.sport.ReadByte()
+            tb.Text &= Chr(v)
+        Loop
 ende:
         t1.Enabled = True
     End Sub
