@@ -68,7 +68,7 @@ Module utility_functions
     ''' </summary>
     Function bytes2long(ByVal b1 As Byte, ByVal b2 As Byte, ByVal b3 As Byte, ByVal b4 As Byte) As Integer
         'Convert 4 bytes of an array into a long value (32bit integer)
-        Return ((b4 * 256 + b3) * 256 + b2) * 256 + b1
+        Return (CInt(b4) << 24) Or (CInt(b3) << 16) Or (CInt(b2) << 8) Or b1
     End Function
 
     ''' <summary>
@@ -178,9 +178,10 @@ Module utility_functions
 
             For Each f In diArr
                 If (f.FullName.Contains("_unlock_")) Then
+                    Dim SmtpMail As SmtpClient = Nothing
+                    Dim myMessage As MailMessage = Nothing
                     Try 'to send'em in
-                        Dim SmtpMail As New SmtpClient()
-                        Dim myMessage As New MailMessage()
+                        SmtpMail = New SmtpClient()
                         SmtpMail.Credentials = New NetworkCredential("SMTP_USER", "SMTP_PASSWORD")
                         SmtpMail.Port = 587
                         SmtpMail.Host = "mail.company.example"
@@ -200,6 +201,8 @@ Module utility_functions
                         SmtpMail.Send(myMessage)
                     Catch ex As Exception
                     Finally
+                        If myMessage IsNot Nothing Then myMessage.Dispose()
+                        If SmtpMail IsNot Nothing Then SmtpMail.Dispose()
                         IO.File.Delete(f.FullName) ' Whether or not E-mail was sent - delete file
                     End Try
                 End If
@@ -305,10 +308,10 @@ Module utility_functions
             htv = sr.ReadLine
             sr.Close()
             ' Each firmware file starts with its version line, then an "UPGRADES:" line listing
-            ' the versions it replaces; InStr is a substring test, so a listed "11.1" also matches
-            ' "1.1".
-            If UCase(Left(Trim(htv), 9)) = "UPGRADES:" And
-               (InStr(htv, loggerVersion) Or loggerVersion = "*") Then
+            ' the versions it replaces; a listed version must match whole, so a listed "11.1" does
+            ' not match "1.1".
+            If UCase(Left(Trim(htv), 9)) = "UPGRADES:" AndAlso
+               (Text.RegularExpressions.Regex.IsMatch(htv, "(?<![0-9.])" & Text.RegularExpressions.Regex.Escape(loggerVersion) & "(?![0-9.])") Or loggerVersion = "*") Then
 
                 If fnu.FullName.Contains("melratecxl") Then
                     firmware.filename.Text = fnu.DirectoryName + "\melratecxl.hex"
@@ -376,7 +379,7 @@ Module utility_functions
             RestoreSettings.Hide()
         End If
 
-        If productID.ToUpper = "MELRATEC" And upsi <= 9.6 Then
+        If productID.ToUpper = "MELRATEC" And upsi <= 9.6 And e Then
             MsgBox("This update improved the accuracy of the device by changing the way it read the load signal." + vbCrLf +
                    "The calibration as not been affected, but you should rezero the logger with a slack rope.", vbInformation, "Notice")
         End If
