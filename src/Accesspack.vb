@@ -1010,15 +1010,17 @@ Public Class Accesspack
                     config2file()
                     bt.SetP("<unlock>", "")
                     Wait(100)
-                    For I = 0 To updatelist.Count - 1
+                    Do While updatelist.Count > 0
                         ' DoEvents keeps the window responsive during the 100 ms gaps between
                         ' commands.
                         Application.DoEvents()
-                        cmd = updatelist.Keys(I).ToString
-                        Data = updatelist.Item(I).ToString
+                        If updatelist.Count = 0 Then Exit Do
+                        cmd = updatelist.Keys(0).ToString
+                        Data = updatelist.Item(0).ToString
+                        updatelist.Remove(cmd)
                         bt.SetP(cmd, Data)
                         Wait(100)
-                    Next
+                    Loop
                 End If
                 updatelist.Clear()
             End If

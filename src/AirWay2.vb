@@ -158,18 +158,20 @@ Public Class AirWay2
                 ' go out. Each command is followed by aw2delay ms.
                 config2file()           'Save config to file
 
-                For x As Integer = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     ' DoEvents lets the title change show while each command is sent.
                     Me.Text = "AirWay2..."
                     Application.DoEvents()
+                    If updatelist.Count = 0 Then Exit Do
 
 
-                    cmd = updatelist.Keys(x).ToString
-                    tmpVal = updatelist.Item(x).ToString
+                    cmd = updatelist.Keys(0).ToString
+                    tmpVal = updatelist.Item(0).ToString
+                    updatelist.Remove(cmd)
                     bt.SetP(cmd, tmpVal)
                     Utility_Functions.wait(aw2delay)
                     Me.Text = "AirWay2"
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If

@@ -52,12 +52,14 @@ Public Class Door2
         If updateTO > 0 Then
             updateTO = updateTO - 1
             If updateTO = 0 And updatelist.Count > 0 Then
-                For i = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
-                    Dim cmd As String = updatelist.Keys(i).ToString
-                    Dim valu As String = updatelist(i).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    Dim cmd As String = updatelist.Keys(0).ToString
+                    Dim valu As String = updatelist(0).ToString
+                    updatelist.Remove(cmd)
                     bt.doSet(CInt(cmd), valu)
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If

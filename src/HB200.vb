@@ -228,16 +228,18 @@ Public Class HB200
                 ' not what the unit accepted. The title shows "HB200..." while each item goes out.
                 If updateTO = 0 Then
                     config2File()
-                    For updatei = 0 To updatelist.Count - 1
+                    Do While updatelist.Count > 0
                         Me.Text = "HB200..."
                         Application.DoEvents()
-                        myID = updatelist.Keys(updatei).ToString
-                        value = updatelist.Item(updatei).ToString
+                        If updatelist.Count = 0 Then Exit Do
+                        myID = updatelist.Keys(0).ToString
+                        value = updatelist.Item(0).ToString
+                        updatelist.Remove(myID)
                         bt.doSet(myID, value)
                         utility_Functions.Wait(100)
                         utility_Functions.Wait(100)
                         Me.Text = "HB200"
-                    Next
+                    Loop
                     updatelist.Clear()
                 End If
             End If

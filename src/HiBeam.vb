@@ -114,15 +114,17 @@ Public Class HiBeam
                 Wait(100)
                 ' Commands go out in the order they were first queued, with 200 ms between each
                 ' one, then the list is emptied.
-                For i As Integer = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Text = "HiBeam..."
                     Application.DoEvents()
-                    action = updatelist.Keys(i).ToString
-                    value = updatelist(i).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    action = updatelist.Keys(0).ToString
+                    value = updatelist(0).ToString
+                    updatelist.Remove(action)
                     bt.SetP(action, value)
                     Wait(100)
                     Wait(100)
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If

@@ -256,15 +256,17 @@ Public Class HoistnetGW
             If UpdateTO = 0 Then
                 config2file()   'save to a file
 
-                For i = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Me.Text = "HoistNet GateWay..."
                     Application.DoEvents()
-                    n = updatelist.Keys(i).ToString
-                    sv = updatelist(i).ToString()
+                    If updatelist.Count = 0 Then Exit Do
+                    n = updatelist.Keys(0).ToString
+                    sv = updatelist(0).ToString()
+                    updatelist.Remove(n)
                     bt.doSet(n, sv)
                     Wait(100)
                     Me.Text = "HoistNet GateWay"
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If

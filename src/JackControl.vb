@@ -120,7 +120,6 @@ Public Class JackControl
     ''' </summary>
     Private Sub UpdateTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick
         UpdateTimer.Enabled = False
-        Dim j As Integer
         If Val(bt.doGet(30, 1500)) = 1 Then
             cbTouchProbe.CheckState = CheckState.Checked
         Else
@@ -133,15 +132,17 @@ Public Class JackControl
             ' The config file is written from the on-screen values before the queue is sent.
             If UpdateTO = 0 Then
                 config2file()
-                For j = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Me.Text = "Jack Control..."
                     Application.DoEvents()
-                    c = updatelist.Keys.Item(j).ToString
-                    v = updatelist.Item(j).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    c = updatelist.Keys.Item(0).ToString
+                    v = updatelist.Item(0).ToString
+                    updatelist.Remove(c)
                     bt.doSet(c, v)
                     Wait(100)
                     Me.Text = "Jack Control"
-                Next j
+                Loop
                 updatelist.Clear()
             End If
         End If

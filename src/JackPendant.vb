@@ -165,15 +165,17 @@ Public Class JackPendant
             ' apart.
             If UpdateTO = 0 Then
                 config2file()
-                For i As Integer = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Me.Text = "Jack Pendant..."
                     Application.DoEvents()
-                    Dim cmd As String = updatelist.Keys(i).ToString
-                    Dim valu As String = updatelist.Item(i).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    Dim cmd As String = updatelist.Keys(0).ToString
+                    Dim valu As String = updatelist.Item(0).ToString
+                    updatelist.Remove(cmd)
                     bt.doSet(CType(cmd, Integer), valu)
                     Wait(100)
                     Me.Text = "Jack Pendant"
-                Next
+                Loop
 
                 pbar_Battery.Value = Val(bt.doGet(21, 1500))
                 dtemp = pbar_Battery.Value / 1000

@@ -37,14 +37,14 @@ Public Class LFC_Advanced
         ' clear update queue
         If updateTO > 0 Then updateTO -= 1
         If updateTO = 0 And updatelist.Count > 0 Then
-            For i As Integer = 0 To (updatelist.Count - 1)
-                Dim p As String = updatelist.Keys(i).ToString ' Get the variable name
-                Dim v As String = (updatelist.Item(i).ToString)     ' Get the variable value
+            Do While updatelist.Count > 0
+                Dim p As String = updatelist.Keys(0).ToString ' Get the variable name
+                Dim v As String = (updatelist.Item(0).ToString)     ' Get the variable value
+                updatelist.Remove(p)
                 bt.doSet(p, v)                                   ' Set the variable
-            Next
+            Loop
             bt.doSet(102, 1)                                        ' return to idle
             Wait(200)
-            updatelist.Clear()               ' clear the difference list
         End If
     End Sub
 

@@ -48,15 +48,17 @@ Partial Public Class Maxout
             ' queued setting is sent with a one second gap between commands.
             If UpdateTO = 0 Then
                 config2file()
-                For i As Integer = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Me.Text = "MaxOut..."
                     Application.DoEvents()
-                    Dim key As String = updatelist.Keys(i).ToString
-                    Dim valu As String = updatelist.Item(i).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    Dim key As String = updatelist.Keys(0).ToString
+                    Dim valu As String = updatelist.Item(0).ToString
+                    updatelist.Remove(key)
                     bt.SetP(key, valu)
                     Wait(1000)
                     Me.Text = "MaxOut"
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If

@@ -274,12 +274,14 @@ Partial Public Class MaxoutDX
         If updateTO > 0 Then
             updateTO -= 1
             If updateTO = 0 And updatelist.Count > 0 Then
-                For i = 0 To updatelist.Count - 1 Step 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
-                    outstring = updatelist.Keys(i).ToString
-                    outtemp = updatelist.Item(i).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    outstring = updatelist.Keys(0).ToString
+                    outtemp = updatelist.Item(0).ToString
+                    updatelist.Remove(outstring)
                     bt.doSet(outstring, outtemp)
-                Next
+                Loop
                 updatelist.Clear()
                 ' Sent after all queued values, the same order zeroing and calibration use when
                 ' writing 15 or 14.

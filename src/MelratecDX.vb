@@ -758,16 +758,17 @@ Public Class MelratecDX
                 End Try
 
                 config2File()
-                For i As Integer = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
-                    Dim cmd As String = updatelist.Keys(i).ToString
-                    Dim valu As String = updatelist.Item(i).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    Dim cmd As String = updatelist.Keys(0).ToString
+                    Dim valu As String = updatelist.Item(0).ToString
+                    updatelist.Remove(cmd)
                     bt.doSet(cmd, valu)
 
 
-                Next
+                Loop
                 Wait(1000)
-                updatelist.Clear()
 
             End If
 

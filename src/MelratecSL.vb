@@ -205,17 +205,17 @@ Public Class MelratecSL
             ' wait follows it.
             If updateTO = 0 And updatelist.Count > 0 Then
                 config2File()
-                Dim i As Integer
                 Dim s, a, v As String
-                For i = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
-                    s = updatelist.Keys(i).ToString
-                    v = updatelist.Item(i).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    s = updatelist.Keys(0).ToString
+                    v = updatelist.Item(0).ToString
+                    updatelist.Remove(s)
                     bt.doSet(CInt(s), v)
-                Next
+                Loop
                 bt.doSet(102, 1)
                 utility_functions.Wait(1000)
-                updatelist.Clear()
             End If
         End If
         ' Turning the timer off and on restarts its interval, so the next tick comes a full

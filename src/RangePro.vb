@@ -126,21 +126,23 @@ Public Class RangePro
         Me.Text = "RangePro"
     End Sub
     Public Sub DoUpdates()
-        Dim tnum As Integer, tstr As String, tstr2 As String
+        Dim tstr As String, tstr2 As String
         'is there any updating to do ?
         If updatelist.Count > 0 Then
             config2File()
         End If
         ' Keys go out one by one, 2000 ms apart, so three edits take about 6 s.
-        For tnum = 0 To updatelist.Count - 1
+        Do While updatelist.Count > 0
             Me.Text = "RangePro..."
             Application.DoEvents()
-            tstr = updatelist.Keys(tnum).ToString
-            tstr2 = updatelist.Item(tnum).ToString
+            If updatelist.Count = 0 Then Exit Do
+            tstr = updatelist.Keys(0).ToString
+            tstr2 = updatelist.Item(0).ToString
+            updatelist.Remove(tstr)
             bt.SetP(tstr, tstr2)
             Wait(2000)
             Me.Text = "RangePro"
-        Next
+        Loop
         updatelist.Clear()
     End Sub
     Private Sub UpdateTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick

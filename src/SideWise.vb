@@ -289,16 +289,18 @@ Public Class SideWise
                 ' The file is written from the form before the queued values are sent to the unit.
                 config2File()
                 utility_functions.Wait(100)
-                For i = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Me.Text = "SideWise..."
                     Application.DoEvents()
+                    If updatelist.Count = 0 Then Exit Do
 
-                    Dim cmd As String = updatelist.Keys(i).ToString
-                    Dim valu As String = updatelist.Item(i).ToString
+                    Dim cmd As String = updatelist.Keys(0).ToString
+                    Dim valu As String = updatelist.Item(0).ToString
+                    updatelist.Remove(cmd)
 
                     globals.bt.doSet(cmd, valu)
                     utility_functions.Wait(100)
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If

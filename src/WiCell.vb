@@ -119,16 +119,16 @@ Public Class WiCell
         If updateTO > 0 Then
             updateTO -= 1
             If updateTO = 0 And updatelist.Count > 0 Then
-                Dim i As Integer
-                For i = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
-                    s1 = (updatelist.Keys(i)).ToString
-                    s2 = (updatelist(i)).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    s1 = updatelist.Keys(0).ToString
+                    s2 = updatelist(0).ToString
+                    updatelist.Remove(s1)
                     bt.doSet(s1, s2)
                     Wait(100)
-                Next i
+                Loop
                 Wait(1000)
-                updatelist.Clear()
             End If
         End If
         ' Toggling restarts the interval from the end of this handler, so slow writes do not cause

@@ -391,7 +391,6 @@ Public Class Saber6
         Static i As Integer
         Dim attr As String
         Dim valu As String
-        Dim idx As Integer
         ' very primitive multi-command buffering system'
         UpdateTimer.Enabled = False
         i = i + 1
@@ -411,15 +410,17 @@ Public Class Saber6
                 config2file()
                 utility_functions.Wait(100)
                 ' Need to send individual updates'
-                For idx = 0 To updatelist.Count - 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
-                    attr = updatelist.Keys(idx).ToString
-                    valu = updatelist(idx).ToString
+                    If updatelist.Count = 0 Then Exit Do
+                    attr = updatelist.Keys(0).ToString
+                    valu = updatelist(0).ToString
+                    updatelist.Remove(attr)
                     ' Keys are command numbers as text, so each must parse as an Integer.
                     bt.doSet(CType(attr, Integer), valu)
                     utility_functions.Wait(100)
                     utility_functions.Wait(100)
-                Next
+                Loop
                 updatelist.Clear()
             End If
         End If

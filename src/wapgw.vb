@@ -85,18 +85,19 @@ Public Class wapgw
             If updateTO = 0 And updatelist.Count > 0 Then
                 ' The file is written before the unit and leaves out the password.
                 config2File()
-                For i As Integer = 0 To updatelist.Count - 1 Step 1
+                Do While updatelist.Count > 0
                     Application.DoEvents()
+                    If updatelist.Count = 0 Then Exit Do
                     Dim s, v As String
-                    s = updatelist.Keys(i).ToString
-                    v = updatelist(i).ToString
+                    s = updatelist.Keys(0).ToString
+                    v = updatelist(0).ToString
+                    updatelist.Remove(s)
                     ' Keys are command numbers stored as text.
                     bt.doSet(CInt(s), v)
                     Wait(100)
-                Next
+                Loop
                 bt.doSet(102, 1)
                 Wait(1000)
-                updatelist.Clear()
             End If
         End If
 
