@@ -208,7 +208,14 @@ Public Class HiBeam
             TopLevelControl.Cursor = Cursors.WaitCursor
             ' Tons typed by the user become kg. Anything over 1,000,000 kg (1000 t) is refused,
             ' negatives become 0, and under 2 kg is refused.
-            Dim d As Double = CDbl(s) * 1000
+            Dim d As Double
+            Try
+                d = CDbl(s) * 1000
+            Catch ex As InvalidCastException
+                TopLevelControl.Cursor = Cursors.Default
+                MsgBox(s & " is not a valid load.", MsgBoxStyle.Exclamation)
+                Return False
+            End Try
             If d > 1000000 Then
                 TopLevelControl.Cursor = Cursors.Default
                 MsgBox("Either this is the worlds biggest crane or you mistyped the load on the hook!", MsgBoxStyle.Exclamation)

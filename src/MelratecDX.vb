@@ -914,7 +914,7 @@ Public Class MelratecDX
     End Function
 
     Private Sub tbTime_TextChanged(sender As Object, e As EventArgs)
-        add2ul(50, Now.ToString("dd/MM/yy HH:mm"))
+        add2ul(50, Now.ToString("dd/MM/yy HH:mm", Globalization.CultureInfo.InvariantCulture))
 
     End Sub
     Private Sub bupload_Click(sender As Object, e As EventArgs) Handles bupload.Click
@@ -1124,6 +1124,7 @@ Public Class MelratecDX
                 End If
             End If
             filterLoad(bt.doGetNum(11), True)
+            Me.updateTimer.Enabled = True
             Return
         End If
 
@@ -1134,6 +1135,7 @@ Public Class MelratecDX
             If val < -100000 Then
                 MsgBox("The Melratec is indicating a large negative load. Please check the load sensor connection and re zero.", MsgBoxStyle.Exclamation, "There was a problem")
                 Me.Cursor = Cursors.Default
+                Me.updateTimer.Enabled = True
                 Return
 
 
@@ -1185,6 +1187,7 @@ Public Class MelratecDX
                 End If
             End If
             filterLoad(bt.doGetNum(11), True)
+            Me.updateTimer.Enabled = True
             Return
         End If
 
@@ -1244,6 +1247,8 @@ Public Class MelratecDX
             Me.updateTimer.Enabled = True
 
 
+        Else
+            Me.updateTimer.Enabled = True
         End If
 
     End Sub
@@ -1374,6 +1379,7 @@ Public Class MelratecDX
 
         updateTimer.Enabled = False
         con.ShowDialog()
+        con.Dispose()
         Wait(1000)
         updateTimer.Enabled = True
 
@@ -1381,6 +1387,7 @@ Public Class MelratecDX
     Private Sub bPickNet2_Click(sender As Object, e As EventArgs) Handles bPickNet2.Click
         Dim con As New dxBind(tbHoistNet2, 71)
         con.ShowDialog()
+        con.Dispose()
         updateTimer.Enabled = False
         Wait(1000)
         updateTimer.Enabled = True

@@ -312,7 +312,7 @@ Public Class MelratecSL
         Return t
     End Function
     Private Sub tbTime_TextChanged(sender As Object, e As EventArgs)
-        add2ul(50, Now.ToString("dd/MM/yy HH:mm"))
+        add2ul(50, Now.ToString("dd/MM/yy HH:mm", Globalization.CultureInfo.InvariantCulture))
     End Sub
     Private Sub bupload_Click(sender As Object, e As EventArgs)
         Dim sw As System.IO.StreamWriter
@@ -460,6 +460,7 @@ Public Class MelratecSL
                 End If
             End If
             utility_functions.filterLoad(bt.doGetNum(11), True)
+            updateTimer.Enabled = True
             Return
         End If
         Cursor = Cursors.WaitCursor
@@ -471,6 +472,7 @@ Public Class MelratecSL
             If (s < -100000) Then
                 MsgBox("The Melratec is indicating a large negative load. Please check the load sensor connection and re zero.", Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "There was a problem")
                 Cursor = Cursors.Default
+                updateTimer.Enabled = True
                 Return
             End If
             utility_functions.Wait(100) ' it takes a while for the control at the other end to update NewLL
@@ -508,10 +510,11 @@ Public Class MelratecSL
                 End If
             End If
             utility_functions.filterLoad(bt.doGetNum(11), True)
+            updateTimer.Enabled = True
             Return
         End If
 
-        If MsgBox("You may be about to do something stupid!" + vbNewLine + "Recalibrating the unit should only be done if you have a test weight." + vbNewLine + " Are you sure you want to proceed?", 52) <> MsgBoxResult.Yes Then Return
+        If MsgBox("You may be about to do something stupid!" + vbNewLine + "Recalibrating the unit should only be done if you have a test weight." + vbNewLine + " Are you sure you want to proceed?", 52) <> MsgBoxResult.Yes Then updateTimer.Enabled = True : Return
         Wait(100)
         ' Register 15 holds the zero. A value of 0 means the unit was never zeroed, so calibration
         ' is refused.

@@ -169,6 +169,7 @@ Public Class WiCell
                 End If
             End If
             filterLoad(bt.doGetNum(11), True)
+            updateTimer.Enabled = True
             Exit Sub
         End If
 
@@ -179,6 +180,7 @@ Public Class WiCell
             If z < -100000 Then
                 MsgBox("The Melratec is indicating a large negative load. Please check the load sensor connection and re zero.", MsgBoxStyle.Exclamation, "There was a problem")
                 Cursor = Cursors.Default
+                updateTimer.Enabled = True
                 Exit Sub
             End If
             Wait(100)
@@ -240,6 +242,10 @@ Public Class WiCell
 
         Catch ex As Exception
             MsgBox("error:" & ex.Message)
+            pbar1.Visible = False
+            Cursor = Cursors.Default
+            updateTimer.Enabled = True
+            Exit Sub
         End Try
 
         pbar1.Visible = False
