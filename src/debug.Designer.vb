@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class DebugForm
+Partial Class debug
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -21,44 +21,37 @@ Partial Class DebugForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.mainMenu1 = New System.Windows.Forms.MainMenu(Me.components)
-        Me.tbdebug = New System.Windows.Forms.TextBox
-        Me.bRefresh = New System.Windows.Forms.Button
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.TextBox1 = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
         '
-        'tbdebug
+        'TextBox1
         '
-        Me.tbdebug.Font = New System.Drawing.Font("Tahoma", 8.0!)
-        Me.tbdebug.Location = New System.Drawing.Point(9, 10)
-        Me.tbdebug.Multiline = True
-        Me.tbdebug.Name = "tbdebug"
-        Me.tbdebug.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.tbdebug.Size = New System.Drawing.Size(216, 564)
-        Me.tbdebug.TabIndex = 0
+        Me.TextBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TextBox1.Location = New System.Drawing.Point(15, 19)
+        Me.TextBox1.Multiline = True
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(213, 237)
+        Me.TextBox1.TabIndex = 0
         '
-        'bRefresh
-        '
-        Me.bRefresh.Location = New System.Drawing.Point(9, 580)
-        Me.bRefresh.Name = "bRefresh"
-        Me.bRefresh.Size = New System.Drawing.Size(63, 21)
-        Me.bRefresh.TabIndex = 1
-        Me.bRefresh.Text = "Load"
-        '
-        'DebugForm
+        'debug
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(240, 613)
-        Me.Controls.Add(Me.bRefresh)
-        Me.Controls.Add(Me.tbdebug)
+        Me.ClientSize = New System.Drawing.Size(240, 268)
+        Me.Controls.Add(Me.TextBox1)
         Me.Menu = Me.mainMenu1
-        Me.Name = "DebugForm"
-        Me.Text = "DebugForm"
+        Me.Name = "debug"
+        Me.Text = "debug"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents bRefresh As System.Windows.Forms.Button
-    Friend WithEvents tbdebug As System.Windows.Forms.TextBox
+
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Private mainMenu1 As System.Windows.Forms.MainMenu
 End Class
