@@ -668,7 +668,7 @@ Public Class ManageFirmware
         Dim [try] As Integer = 0
         ' Probe the bootloader up to three times; only version "1.4" is accepted.
         While [try] < 3
-            mz32.SendCommand(1, 30, 200)
+            mz32.SendCommand(READ_BOOT_INFO, 30, 200)
             Wait(200)
             If mz32.VerStr = "1.4" Then
                 Exit While
@@ -688,7 +688,7 @@ Public Class ManageFirmware
             Return False
         End If
 
-        mz32.SendCommand(2, 3, 5000)
+        mz32.SendCommand(ERASE_FLASH, 3, 5000)
         ' The erase wait ends at the erase reply or when its retries are used up (GetProgress 0);
         ' the write wait ends when every frame is acknowledged or the device stops acknowledging.
         While mz32.flashErased = False And mz32.GetProgress(0, 100) > 0
@@ -696,7 +696,7 @@ Public Class ManageFirmware
         End While
         Wait(100)
 
-        mz32.SendCommand(3, 3, 500)
+        mz32.SendCommand(PROGRAM_FLASH, 3, 500)
         pb.Visible = True
         While mz32.flashWritten = False And mz32.deviceTimedOut = False
             pb.Value = mz32.GetProgress(0, 100)
@@ -709,7 +709,7 @@ Public Class ManageFirmware
         End If
         MsgBox("!!Woo bloody hoo!!", MsgBoxStyle.Information, "lalala")
 
-        mz32.SendCommand(5, 1, 500)
+        mz32.SendCommand(JMP_TO_APP, 1, 500)
         Wait(100)
         mz32.ClosePort()
         Return True
