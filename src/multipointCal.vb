@@ -93,10 +93,10 @@ Module multipointCal
         'write all cal points back to micro
         For frig = 0 To 9
             'okay so now we have a nice sorted set of points with no repeats, lets chuck em back in 
-            Dim [when] As Double = localmptcal.Item(frig).cal
+            Dim factor As Double = localmptcal.Item(frig).cal
             ' Factors are written with three decimals. Each pair is written factor first, with a
             ' 50 ms pause after each write.
-            bt.doSet(200 + frig, [when].ToString("0.000"))
+            bt.doSet(200 + frig, factor.ToString("0.000"))
             Wait(50)
             bt.doSet(210 + frig, localmptcal.Item(frig).point)
             Wait(50)
