@@ -315,7 +315,7 @@ Public Class Accesspack
         y0 = d.Year - 2000 ' y0 = no. of year past 2000
         Dim m0 As Integer = d.Month
         Dim d0 As Integer = d.Day - 1
-        ds = 365 * y0 + y0 \ 4 ' days in years past 2000 plus leap days
+        ds = 365 * y0 + (y0 + 3) \ 4 ' days in years past 2000 plus leap days
         ds = ds + d0 ' plus days since start of year
 
         ' Every year divisible by 4 is treated as leap, which matches the calendar from 2000 to
@@ -712,6 +712,8 @@ Public Class Accesspack
         Wait(100)
         nud_mf_end.Value = SafeVal(lGetP("w"), 1, 160)
         mf_last = CInt(nud_mf_end.Value)
+        ' g is shown nowhere, but saved presets hold it, so it is read for Compare_Preset_File.
+        lGetP("g")
 
         '*************** Build presets file ************************
         buildPresetList()
@@ -1147,11 +1149,11 @@ Public Class Accesspack
 
     Private Sub doExit()
         TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Pending edits are forced out by setting the countdown to 1, so the next tick sends them
+        ' Pending edits are forced out by setting the countdown to 1 and running the tick at once,
         ' before the unit is restarted.
         If UpdateTO > 0 Then
             UpdateTO = 1
-            Wait(1000)
+            UpdateTimer_Tick(Me, Nothing)
         End If
         UpdateTimer.Enabled = False
         APReboot()

@@ -180,10 +180,10 @@ Public Class AirWay
     Private Sub doExit()
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
 
-        ' Pending changes get the countdown cut to one tick so they are sent on the next tick.
+        ' Pending changes get the countdown cut to one tick, and the tick is run at once to send them.
         If UpdateTO > 0 Then
             UpdateTO = 1
-            wait(1000)
+            UpdateTimer_Tick(Me, Nothing)
         End If
 
         UpdateTimer.Enabled = False

@@ -312,11 +312,10 @@ Public Class AirWay2
     Private Sub doExit()
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
 
-        ' Setting the countdown to 1 makes the next tick send the pending changes. The timer is
-        ' stopped only after waiting one interval.
+        ' Setting the countdown to 1 and running the tick at once sends the pending changes.
         If UpdateTO > 0 Then
             UpdateTO = 1
-            Utility_Functions.wait(1000)
+            updateTimer_Tick(Me, Nothing)
         End If
         updateTimer.Enabled = False
         KillTheApp()

@@ -163,10 +163,9 @@ Public Class CheckPoint
     Private Sub CheckPoint_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
         If (UpdateTO > 0) Then
-            ' Setting this to 1 makes the next tick send any queued edits. The wait spans one
-            ' timer interval.
+            ' Setting this to 1 and running the tick at once sends any queued edits.
             UpdateTO = 1
-            Utility_Functions.Wait(1000)
+            updateTimer_Tick(Me, Nothing)
         End If
         updateTimer.Enabled = False
         Utility_Functions.KillTheApp()

@@ -179,6 +179,8 @@ Public Class Connect2
     ''' </summary>
     Private Sub Connect(ByRef JALNOLOR_Device As ListViewItem, ByVal asDebug As Boolean)
         'use HWVer to pass firmware version to called forms so they can do version-sensitive stuff.
+        ' It is cleared first, so no form gets the version of the device connected before.
+        HWVer = ""
 
         pinging = True
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -24,11 +24,11 @@ Public Class Door2
         'Set the values for the time fields:
         Dim sch_from As Integer = CInt(bt.doGetNum(51))
         ' Out-of-range values fall back to midnight for the start, and to 23:59 for the end below.
-        If sch_from > 24 * 60 Then sch_from = 0
+        If sch_from >= 24 * 60 Or sch_from < 0 Then sch_from = 0
         ' The device holds minutes since midnight, so 570 shows as 09:30.
         tbFrom.Text = dt2text(New Date(2016, 1, 1, Math.Floor(sch_from / 60), CInt(sch_from - (Math.Floor(sch_from / 60) * 60)), 0))
         Dim sch_to As Integer = CInt(bt.doGetNum(52))
-        If sch_to > 24 * 60 Then sch_to = 24 * 60 - 1
+        If sch_to >= 24 * 60 Or sch_to < 0 Then sch_to = 24 * 60 - 1
         tbTo.Text = dt2text(New Date(2016, 1, 1, Math.Floor(sch_to / 60), CInt(sch_to - (Math.Floor(sch_to / 60) * 60)), 0))
 
         tb_FW.Text = bt.doGet(2, 1500)

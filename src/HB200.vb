@@ -35,8 +35,8 @@ Public Class HB200
 
     ''' <summary>
     ''' Averages 20 raw readings, each at least 200 ms apart, after a 2 s pause. With the pause,
-    ''' this takes at least 6 s. It returns 0 if the unit stops responding. The cursor is reset on
-    ''' that path, but the timer is not re-enabled.
+    ''' this takes at least 6 s. It returns 0 if the unit stops responding, with the cursor reset
+    ''' and the timer back on.
     ''' </summary>
     Public Function getHookAverage() As Long
         Dim avgVal, readVal As Long
@@ -60,6 +60,7 @@ Public Class HB200
             If retries > 15 Then
                 MsgBox("There was a problem getting an average value, the unit didn't respond.", vbExclamation, "A problem")
                 Me.TopLevelControl.Cursor = Cursors.Default
+                updateTimer.Enabled = True
                 Return 0
             End If
             avgVal = avgVal + readVal
@@ -382,14 +383,14 @@ Public Class HB200
             'nothing to do but let the user retype the number 
         End Try
 
-        If fwVer > 5.85 Then
+        If fwVer > 5.85! Then
             Me.rbmlb.Checked = (bt.doGet(61, 1500) = "1")
             updateUnits()
         Else
             Me.gbUnits.Visible = False
         End If
 
-        If fwVer > 2.1 Then
+        If fwVer > 2.1! Then
             ibt = bt.doGetNum(27)
             ' The unit's value indexes cbBaud's five entries. Anything outside 0-4 falls back to
             ' 9600.
@@ -399,7 +400,7 @@ Public Class HB200
             cbBaud.SelectedIndex = ibt
         End If
 
-        If fwVer > 3.21 Then
+        If fwVer > 3.21! Then
             cbpersistTare.Visible = True
             ibt = bt.doGetNum(28)
             If ibt = 1 Then
@@ -411,7 +412,7 @@ Public Class HB200
             cbpersistTare.Visible = False
         End If
 
-        If fwVer > 3.31 Then
+        If fwVer > 3.31! Then
             cbSum.Visible = True
             ibt = bt.doGetNum(74)
             If ibt = 1 Then
@@ -421,7 +422,7 @@ Public Class HB200
             End If
         End If
 
-        If fwVer > 1.7 Then
+        If fwVer > 1.7! Then
             gbTons.Visible = True
             If bt.doGet(19, 1500) = "1" Then
                 rbTons.Checked = True
@@ -504,11 +505,11 @@ Public Class HB200
 
     Private Sub HB200_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Disposed
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Dropping the countdown to 1 lets the next tick, one interval away, flush any queued
-        ' writes before the timer is stopped.
+        ' Dropping the countdown to 1 and running the tick at once flushes any queued writes
+        ' before the timer is stopped.
         If updateTO > 0 Then
             updateTO = 1
-            utility_Functions.Wait(1000)
+            updateTimer_Tick(Me, Nothing)
         End If
 
         updateTimer.Enabled = False
@@ -567,7 +568,7 @@ Public Class HB200
                 MsgBox("The your entry '" & mySWL & "' was not a number", MsgBoxStyle.Exclamation)
                 Exit Sub
             End Try
-            If fwVer < 4.95 Then ' if less than version 4.95 80% was hard coded, so just 2000
+            If fwVer < 4.95! Then ' if less than version 4.95 80% was hard coded, so just 2000
                 off = 2042032
                 slope = CInt(2042031.8538 / hSWL)
             Else
@@ -621,7 +622,7 @@ Public Class HB200
         myValue = InputBox("Load on hook (in " & displayUnits & ")", "Change value")
 
         If myValue.Contains(",") Then
-            myValue.Replace(",", ".")
+            myValue = myValue.Replace(",", ".")
         End If
 
         If myValue.Length > 0 And myIsNumeric(myValue) Then
@@ -673,7 +674,7 @@ Public Class HB200
             calVal = (avgVal - z) / currentLoad   ' this is the gain calculation
 
             If calVal < 1 Then
-                If calVal = 0 Then
+                If calVal <= 0 Then
                     Me.TopLevelControl.Cursor = Cursors.Default
                     MsgBox("Either you don't have enough load on the hook for this calibration, there is a problem with the load sensor, or the gain is set too low.", MsgBoxStyle.Exclamation)
                     updateTimer.Enabled = True
@@ -749,7 +750,7 @@ Public Class HB200
     Private Sub tb_fw_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles tb_fw.MouseDoubleClick
         Dim x As Integer
         If My.Computer.Keyboard.ShiftKeyDown Then
-            x = MsgBox("Restore factory defaults?", MsgBoxStyle.Question, "Reset Display")
+            x = MsgBox("Restore factory defaults?", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "Reset Display")
             ' These defaults differ from bReset_Settings, for example a limit of 1000 against
             ' 20000.
             If x = MsgBoxResult.Ok Then
@@ -947,7 +948,7 @@ Public Class HB200
             bt.doSet(61, "0")
             utility_Functions.Wait(200)
             ' Multipoint calibration is only reset on firmware above 4.05.
-            If fwVer > 4.05 Then
+            If fwVer > 4.05! Then
                 multipointCal.resetCal()
             End If
             Populate()

@@ -158,6 +158,7 @@ Public Class HiBeam
             If t > 15 Then
                 MsgBox("There was a problem getting an average value, the unit didn't respond.", MsgBoxStyle.Exclamation, "A problem")
                 ' A reading that never arrives ends the whole average with 0.
+                updatetimer.Enabled = True
                 Return 0
             End If
             ts += v
@@ -244,10 +245,10 @@ Public Class HiBeam
             l = getHookAverage("r")
             ' This gives counts per 0.1 kg, rounded to an Integer. For example, l = 300000, z =
             ' 100000 and 5 t (5000 kg) gives 200000 * 10 / 5000 = 400. Below 20 the user is
-            ' warned, and at 0 the calibration is abandoned.
+            ' warned, and at 0 or below, as after a failed average, the calibration is abandoned.
             calVal = (l - z) * 10 / hookLoad_kg ' this yields the slope.
             If calVal < 20 Then
-                If calVal = 0 Then
+                If calVal <= 0 Then
                     TopLevelControl.Cursor = Cursors.Default
                     MsgBox("Either you don't have enough load on the hook for this calibration, there is a problem with the load sensor, or the gain is set too low.", MsgBoxStyle.Exclamation)
                     Exit Function
@@ -367,7 +368,7 @@ Public Class HiBeam
             updatetimer.Enabled = True
             Return False
         Else
-            If sv.Contains(",") Then sv.Replace(",", ".")
+            If sv.Contains(",") Then sv = sv.Replace(",", ".")
             ' sv is known to be non-empty here, so taking the last character is in range. A
             ' trailing "t" or "T" is dropped.
             lt = sv.Substring(sv.Length - 1)
@@ -436,11 +437,11 @@ Public Class HiBeam
     Private Sub doExit()
         ' kein ausweg - phist the app.
         TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Forcing the countdown to 1 makes the next tick flush any pending writes before the timer
-        ' is stopped.
+        ' Forcing the countdown to 1 and running the tick at once flushes any pending writes before
+        ' the timer is stopped.
         If updateTO > 0 Then
             updateTO = 1
-            Wait(1000)
+            updatetimer_Tick(Me, Nothing)
         End If
         updatetimer.Enabled = False
         KillTheApp()

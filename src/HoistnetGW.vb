@@ -126,11 +126,11 @@ Public Class HoistnetGW
 
     Private Sub HoistnetGW_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Setting the countdown to 1 means the next tick sends any queued changes instead of
-        ' waiting out the full delay.
+        ' Setting the countdown to 1 and running the tick at once sends any queued changes instead
+        ' of waiting out the full delay.
         If UpdateTO > 0 Then
             UpdateTO = 1
-            Call Wait(1000)
+            updatetimer_Tick(Me, Nothing)
         End If
         updatetimer.Enabled = False
         KillTheApp()

@@ -103,11 +103,10 @@ Public Class JackControl
     End Sub
     Private Sub doExit()
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Setting the countdown to 1 makes the next tick send the queue, and the one-second wait
-        ' matches the timer interval.
+        ' Setting the countdown to 1 and running the tick at once sends the queue.
         If UpdateTO > 0 Then
             UpdateTO = 1
-            Wait(1000)
+            UpdateTimer_Tick(Me, Nothing)
         End If
         UpdateTimer.Enabled = False
         KillTheApp()

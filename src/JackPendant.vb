@@ -83,7 +83,7 @@ Public Class JackPendant
         tbBTADDR.Text = bt.doGet(3, 1500)
         ' The battery reading is in millivolts, within the bar's 3300 to 4200 range, e.g. 3850
         ' shows as 3.85 V.
-        pbar_Battery.Value = Val(bt.doGet(21, 1500))
+        pbar_Battery.Value = SafeVal(bt.doGet(21, 1500), 3300, 4200)
         dtemp = pbar_Battery.Value / 1000
         lbl_Voltage.Text = dtemp.ToString("0.00") & " V"
 
@@ -140,11 +140,11 @@ Public Class JackPendant
     End Sub
     Private Sub doExit()
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Setting the countdown to 1 makes the next tick flush the pending changes. The one-second
-        ' wait gives the timer that tick before the app is shut down.
+        ' Setting the countdown to 1 and running the tick at once flushes the pending changes
+        ' before the app is shut down.
         If UpdateTO > 0 Then
             UpdateTO = 1
-            Wait(1000)
+            UpdateTimer_Tick(Me, Nothing)
         End If
 
         UpdateTimer.Enabled = False
@@ -177,7 +177,7 @@ Public Class JackPendant
                     Me.Text = "Jack Pendant"
                 Loop
 
-                pbar_Battery.Value = Val(bt.doGet(21, 1500))
+                pbar_Battery.Value = SafeVal(bt.doGet(21, 1500), 3300, 4200)
                 dtemp = pbar_Battery.Value / 1000
                 lbl_Voltage.Text = dtemp.ToString("0.00") & " V"
 
@@ -242,7 +242,9 @@ Public Class JackPendant
     End Sub
 
     Private Sub JackPendant_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Command 510 is written before 900, with a 100 ms gap between them.
+        ' Pending edits are sent first, so the flash commit holds them. Command 510 is written
+        ' before 900, with a 100 ms gap between them.
+        If UpdateTO > 0 Then UpdateTO = 1 : UpdateTimer_Tick(Me, Nothing)
         If Not bt.doSet(510, "1") Then
             MessageBox.Show("Unable to save AP parameters to flash", "Flash parameter write error", MessageBoxButtons.RetryCancel)
         End If

@@ -271,11 +271,10 @@ Partial Public Class Maxout
 
     Private Sub Form1_close(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Setting the countdown to 1 makes the next tick send the queue at once. This only happens
-        ' if Timer1 can tick during Wait.
+        ' Setting the countdown to 1 and running the tick at once sends the queue.
         If UpdateTO > 0 Then       'if we have an update in progress wait for it to complete
             UpdateTO = 1
-            Wait(1000)
+            Timer1_Tick(Me, Nothing)
         End If
         Me.TopLevelControl.Cursor = Cursors.Default
         Timer1.Enabled = False

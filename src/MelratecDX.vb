@@ -1543,10 +1543,13 @@ Public Class MelratecDX
 
                 Try
                     ' Each unlock gets its own timestamped file. The lines are written in Finally,
-                    ' so they are skipped only if the file could not be opened.
+                    ' so they are skipped only if the file could not be opened; the unit then stays
+                    ' locked, as after a No.
                     loko = New IO.StreamWriter(l + "\FSU_Configs\MelratecDX-" + tb_Equipment_ID.Text + "_unlock_" + Now.ToString("dd_MM_yyyy_HH_mm_ss") + ".txt")
 
                 Catch ex As Exception
+                    Me.cbLocked.Checked = True
+                    updateTimer.Enabled = True
                     Return
 
                 Finally

@@ -20,11 +20,10 @@ Public Class RangePro
 
     Private Sub RangePro_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Setting the countdown to 1 makes the next tick call DoUpdates. The 1000 ms wait spans
-        ' two 500 ms ticks.
+        ' Setting the countdown to 1 and running the tick at once calls DoUpdates.
         If updateTO > 0 Then
             updateTO = 1
-            Wait(1000)
+            UpdateTimer_Tick(Me, Nothing)
         End If
         UpdateTimer.Enabled = False
         KillTheApp()

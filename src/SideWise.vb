@@ -102,7 +102,7 @@ Public Class SideWise
             fwVer = 999.9
         End Try
         ' Fail mode is offered only from firmware 2.05.
-        If fwVer < 2.05 Then
+        If fwVer < 2.05! Then
             gbFailMode.Visible = False
         Else
             gbFailMode.Visible = True
@@ -125,11 +125,10 @@ Public Class SideWise
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
 
         tt2.SetToolTip(Me.pbBubble, "")
-        ' Setting 1 makes the next tick send the pending list. The wait gives that tick time to
-        ' run before the timer stops.
+        ' Setting 1 and running the tick at once sends the pending list before the timer stops.
         If updateTO > 0 Then                               ' Update the block with any pending changes 
             updateTO = 1
-            utility_functions.Wait(1000)
+            updateTimer_Tick(Me, Nothing)
         End If
 
         updateTimer.Enabled = False
@@ -452,9 +451,13 @@ Public Class SideWise
         ' Keeps the confirmation from appearing when populate sets the saved mode.
         If populating Then Exit Sub
         If rbFailSafe.Checked Then
+            ' The timer waits while the box is open, so the "1" that rbFailFunctional just queued
+            ' is not sent before the answer.
+            updateTimer.Enabled = False
             Dim ret As Integer = MsgBox("You may be about to do something stupid!" & vbNewLine & vbNewLine &
                         "'Fail safe' means that a technician will need to turn this setting off before the crane can be moved should the sensor fail." & vbNewLine & vbNewLine &
                         "Are you sure you want to do this?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Important!")
+            updateTimer.Enabled = True
             If ret = MsgBoxResult.Yes Then
                 add2ul("17", "1")
             Else

@@ -213,11 +213,11 @@ Public Class Traffic_Lite
 
     Private Sub Form1_close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
         TopLevelControl.Cursor = Cursors.WaitCursor
-        ' Pending updates get a countdown of 1 so the next tick sends them, followed by a
-        ' one-second pause before the timer stops.
+        ' Pending updates get a countdown of 1 and the tick is run at once to send them before the
+        ' timer stops.
         If UpdateTO > 0 Then
             UpdateTO = 1
-            Wait(1000)
+            UpdateTimer_Tick(Me, Nothing)
         End If
         TopLevelControl.Cursor = Cursors.Default
         UpdateTimer.Enabled = False

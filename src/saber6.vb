@@ -133,7 +133,7 @@ Public Class Saber6
         Dim y As Integer = d.Year - 2000
         Dim m As Integer = d.Month
         Dim d0 As Integer = d.Day
-        Dim Days As Integer = (365 * y) + (y \ 4) ' number of days in the years'
+        Dim Days As Integer = (365 * y) + ((y + 3) \ 4) ' number of days in the years'
         Dim i As Integer
         Days = Days + d0 ' then add the days in this month'
         If y Mod 4 = 0 Then
@@ -157,14 +157,13 @@ Public Class Saber6
         Return t
     End Function
     ''' <summary>
-    ''' If writes are pending, UpdateTO = 1 makes the next tick send them, and the wait covers one
-    ''' 1000 ms timer interval.
+    ''' If writes are pending, UpdateTO = 1 and a tick run at once send them.
     ''' </summary>
     Private Sub doExit()
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
         If UpdateTO > 0 Then
             UpdateTO = 1
-            utility_functions.Wait(1000)
+            UpdateTimer_Tick(Me, Nothing)
         End If
         UpdateTimer.Enabled = False
         utility_functions.KillTheApp()

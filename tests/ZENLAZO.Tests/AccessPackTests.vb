@@ -211,11 +211,12 @@ Public Class AccessPackTests
             Assert.Equal(24, lines.Length)
             Dim add2BT = If(f.cb_add2BT.Checked, "$,1", "$,0"), other = If(f.cb_add2BT.Checked, "$,0", "$,1")
             Assert.Contains(add2BT, lines)
-            ' The saved G line is a command Populate never reads, so without it the preset matches.
-            IO.File.WriteAllLines(file, lines.Where(Function(l) Not l.StartsWith("G,")))
+            ' Saved, it is the preset the unit is shown to match.
+            Assert.Equal(name, CStr(f.cbPresets.SelectedItem))
             Assert.True(CBool(Link2Fixture.CallByName2(f, "Compare_Preset_File", file)))
             IO.File.WriteAllLines(file, lines.Select(Function(l) If(l = add2BT, other, If(l.StartsWith("M,"), "M,33", l))))
             Assert.False(CBool(Link2Fixture.CallByName2(f, "Compare_Preset_File", file)))
+            Answering(Sub() f.cbPresets.SelectedIndex = -1, Function(t) DialogResult.No)
             Dim mark = link.Log().Length
             Dim titles = Answering(Sub() f.cbPresets.SelectedItem = name, Function(t) If(t = "Confirm Setting", DialogResult.No, DialogResult.Yes))
             Assert.Equal("Reconfigure", titles.First())
@@ -256,6 +257,9 @@ Public Class AccessPackTests
     Public Sub DaySerialsCountFromTheStartOf2000AndReadBackTheSameDate()
         Dim f = MyProject.Forms.Accesspack
         Assert.Equal(8840, f.myDateSerial(New Date(2024, 3, 15)))
+        ' 2024 is the leap year before 2025.
+        Assert.Equal(9132, f.myDateSerial(New Date(2025, 1, 1)))
+        Assert.Equal(9132, Link2Fixture.CallByName2(MyProject.Forms.Saber6, "myDateSerial", New Date(2025, 1, 1)))
         For Each d In {New Date(2024, 3, 15), New Date(2027, 6, 30), New Date(2028, 2, 29), New Date(2029, 1, 1)}
             Assert.Equal(d, f.mySerialDate(f.myDateSerial(d)))
             Assert.Equal(d, Link2Fixture.CallByName2(MyProject.Forms.Saber6, "mySerialDate", Link2Fixture.CallByName2(MyProject.Forms.Saber6, "myDateSerial", d)))
@@ -323,6 +327,15 @@ Public Class AccessPackTests
         f.Close()
         Assert.Equal({"SET 51 0", "SET 52 0", "SET 1 DOOR-3", "+++"}, Received(mark))
         Assert.Equal("", bt.ConnectedDevice)
+
+        ' 24:00 held by the unit shows as 00:00 to start and 23:59 to end.
+        link.Open("Shed")
+        f = MyProject.Forms.Door2
+        bt.doSet(51, "1440")
+        bt.doSet(52, "1440")
+        f.populate()
+        Assert.Equal({"00:00", "23:59"}, {f.tbFrom.Text, f.tbTo.Text})
+        f.Close()
     End Sub
 
     <Fact>

@@ -197,6 +197,11 @@ Public Class HiBeamTests
         Answering({"OK", "OK:10"}, Sub() Handler(f, "bControlPro_Click"))
         utility_functions.Wait(6000)
         InOrder(m, "M0", "Z227200", "C679", "G1", "H3")
+        ' A comma decimal separator reads as a point: 6792330 / 6500.
+        m = Mark()
+        Answering({"OK", "OK:6,5"}, Sub() Handler(f, "bControlPro_Click"))
+        utility_functions.Wait(6000)
+        InOrder(m, "Z227200", "C1045")
 
         ' Cal with 5 t on the hook: (average r - z) * 10 / kg, (300000 - 227200) * 10 / 5000.
         m = Mark()
@@ -224,6 +229,16 @@ Public Class HiBeamTests
         m = Mark()
         Handler(f, "b_h1_zero_Click")
         InOrder(m, "Z0", "Z300000")
+
+        ' Readings that never come (r 0) give no calibration, and the display polls on.
+        bt.SetP("R", "0")
+        m = Mark()
+        Assert.Contains("enough load", Answering({"OK:5", "OK", "OK"}, Sub() Handler(f, "b_h1_cal_Click")))
+        Assert.DoesNotContain(Sent(m), Function(x) x.Item2.StartsWith("C"))
+        bt.SetP("R", "300000")
+        m = Mark()
+        utility_functions.Wait(2500)
+        InOrder(m, "?1", "r")
         f.Close()
     End Sub
 
@@ -296,6 +311,10 @@ Public Class HiBeamTests
         Answering({"OK:2000"}, Sub() Handler(f, "b_Cal_Click"))
         Dim zero = CInt(Reply("GET 11").Substring(4))
         InOrder(m, "GET 11", "SET 12 " & ((250000 - zero) / 2000).ToString("###.00"))
+        ' A comma decimal separator reads as a point.
+        m = Mark()
+        Answering({"OK:2000,0"}, Sub() Handler(f, "b_Cal_Click"))
+        InOrder(m, "GET 11", "SET 12 " & ((250000 - zero) / 2000).ToString("###.00"))
         m = Mark()
         Handler(f, "b_zero_Click")
         InOrder(m, "SET 11 0", "GET 10", "SET 11 250000")
@@ -314,6 +333,15 @@ Public Class HiBeamTests
         Answering({"Yes"}, Sub() Handler(f, "bReset_Settings_Click"))
         InOrder(m, "SET 1 Unconfigured", "SET 12 1.0", "SET 50 flubber", "SET 61 0", "SET 200 1.0", "SET 210 0", "SET 209 1.0", "SET 219 0", "GET 1")
         Assert.Equal("Unconfigured", f.tb_Equipment_ID.Text)
+
+        ' Readings out of range give no gain, and polling goes on.
+        bt.doSet(11, "50000")
+        bt.doSet(10, "60000000")
+        m = Mark()
+        Assert.Contains("enough load", Answering({"OK:2000", "OK", "OK"}, Sub() Handler(f, "b_Cal_Click")))
+        Assert.DoesNotContain(Sent(m), Function(x) x.Item2.StartsWith("SET 12"))
+        Assert.True(f.updateTimer.Enabled)
+        bt.doSet(10, "250000")
         f.Close()
     End Sub
 
@@ -376,7 +404,14 @@ Public Class HiBeamTests
         Answering({"Unbind", "Yes"}, Sub() Handler(f, "bBound2_Click"))
         InOrder(m, "L2")
         Assert.Equal({"Melratec Mel1", ""}, {f.tbBound.Text, f.tbBound2.Text})
+        ' An edit still queued when the form closes is sent on the way out.
+        f.tb_id.Text = "AW2-NORTH"
+        m = Mark()
+        f.Close()
+        InOrder(m, "IAW2-NORTH")
         ' Closed mid-tick, its polling stays off.
+        link.Open("North")
+        f = MyProject.Forms.AirWay2
         CloseDuringTick(f, f.updateTimer, "updateTimer_Tick")
     End Sub
 
@@ -385,7 +420,10 @@ Public Class HiBeamTests
         ' The list's first showing starts its watch on the open form (and a search).
         MyProject.Forms.Connect2.Show()
         utility_functions.Wait(3000)
+        ' The version left by a device opened before is not taken for this one's.
+        MyProject.Forms.Connect2.HWVer = "4.3"
         link.Open("Dock-TL")
+        Assert.Equal("1.5", MyProject.Forms.Connect2.HWVer)
         Dim f = MyProject.Forms.Traffic_Lite
         utility_functions.Wait(2000)
         ' The device list stays hidden while the form is open.

@@ -13,10 +13,10 @@ Public Class JackTests
         link = fixture
     End Sub
 
-    ''' <summary>Runs act while a timer clicks the button named button on every message box.</summary>
-    Private Shared Function Answer(ByVal button As String, ByVal act As Action) As String
+    ''' <summary>Runs act while a timer clicks the button named button on every message box, interval ms after it opens or sooner.</summary>
+    Private Shared Function Answer(ByVal button As String, ByVal act As Action, Optional ByVal interval As Integer = 200) As String
         Dim texts As New List(Of String)
-        Dim t As New Timer With {.Interval = 200}
+        Dim t As New Timer With {.Interval = interval}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
                                    texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
@@ -134,6 +134,11 @@ Public Class JackTests
         Dim f = MyProject.Forms.JackPendant
         Assert.Equal({"Pendant 1", "3.85 V", "2", "SITE1", "A"}, {f.tb_Name.Text, f.lbl_Voltage.Text, f.tb_NumJacks.Text, f.tb_Site.Text, f.tb_Class.Text})
         Assert.Equal({1D, 3D, 12D, 3D}, {f.cb_DescrFE.SelectedIndex, f.ud_Channel.Value, f.ud_no_motion_time.Value, f.ud_touch_travel_limit.Value})
+        ' A battery reading beyond the bar's range shows at its end.
+        bt.doSet(21, "5000")
+        f.populate()
+        Assert.Equal("4.20 V", f.lbl_Voltage.Text)
+        bt.doSet(21, "3850")
         Key(f, "JackPendant_KeyPress", ChrW(1))
         Assert.True(f.tc.TabPages.ContainsKey("Jacks") And f.tc.TabPages.ContainsKey("Radio"))
         Assert.Contains("00:07:80:4A:0C:01" & vbCrLf & "00:07:80:4A:0C:02", Answer("OK", Sub() Link2Fixture.CallByName2(f, "btn_show_bound_Click", Nothing, Nothing)))
@@ -170,9 +175,12 @@ Public Class JackTests
         Assert.Contains("SET 401 00:07:80:4A:0C:01", sent)
         Assert.Contains("GET 10", sent.Substring(sent.IndexOf("SET 402 1")))
 
+        ' An edit still queued at close goes out before the flash commit.
+        f.ud_no_motion_time.Value = 20
         mark = link.Log().Length
         f.Close()
         sent = LogSince(mark)
+        Assert.True(sent.IndexOf("SET 211 20000") >= 0 And sent.IndexOf("SET 211 20000") < sent.IndexOf("SET 510 1"))
         Assert.True(sent.IndexOf("SET 510 1") >= 0 And sent.IndexOf("SET 510 1") < sent.IndexOf("SET 900 1"))
         Assert.Equal("", bt.ConnectedDevice)
     End Sub
@@ -185,6 +193,11 @@ Public Class JackTests
         Assert.Equal({10D, 10D}, {f.udNS.Value, f.udEW.Value})
         Assert.Equal(25, f.tbSensitivity.Value)
         Assert.True(f.gbFailMode.Visible And f.rbFailFunctional.Checked)
+        ' Firmware 2.05 itself offers the fail mode.
+        bt.doSet(2, "2.05")
+        f.populate()
+        Assert.True(f.gbFailMode.Visible)
+        bt.doSet(2, "2.10")
         Dim config = File.ReadAllLines(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "FSU_Configs", "SideWise-SW-1.txt"))
         Assert.Contains("nsZero:0", config)
         Assert.Contains("nsLimit:10", config)
@@ -209,6 +222,12 @@ Public Class JackTests
             Assert.Contains("SET 16 " & If(p = 28, "2", "1"), LogSince(mark))
         Next
 
+        ' Refused after the countdown has run out, fail safe never reaches the unit.
+        mark = link.Log().Length
+        Assert.Contains("Fail safe", Answer("No", Sub() f.rbFailSafe.Checked = True, 1500))
+        utility_functions.Wait(1500)
+        Assert.DoesNotContain("SET 17 1", LogSince(mark))
+        Assert.True(f.rbFailFunctional.Checked)
         mark = link.Log().Length
         Assert.Contains("Fail safe", Answer("Yes", Sub() f.rbFailSafe.Checked = True))
         Link2Fixture.CallByName2(f, "reset_count_over_Click", Nothing, Nothing)

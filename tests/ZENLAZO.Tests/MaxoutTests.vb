@@ -445,6 +445,12 @@ Public Class MaxoutTests
         f.cbLocked.Checked = False
         Assert.True(f.cbLocked.Checked)
         Assert.True(f.updateTimer.Enabled)
+        ' An unlock whose log file cannot be made leaves the unit locked and polled.
+        f.tb_Equipment_ID.Text = "DX/HOIST1"
+        Answer("Yes", "=DX Tester|OK")
+        f.cbLocked.Checked = False
+        Assert.True(f.cbLocked.Checked And f.updateTimer.Enabled)
+        f.tb_Equipment_ID.Text = "DX-HOIST1"
         mark = link.Log().Length
         Answer("Yes", "=DX Tester|OK")
         f.cbLocked.Checked = False
