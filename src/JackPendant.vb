@@ -81,8 +81,8 @@ Public Class JackPendant
         tb_Name.Text = bt.doGet(1, 1500)
         tb_fw_ver.Text = bt.doGet(2, 1500)
         tbBTADDR.Text = bt.doGet(3, 1500)
-        ' The battery reading is in millivolts, within the bar's 3300 to 4200 range, e.g. 3850
-        ' shows as 3.85 V.
+        ' The battery reading is in millivolts, kept within the bar's 3300 to 4200 range, e.g. 3850
+        ' shows as 3.85 V and 5000 as 4.20 V.
         pbar_Battery.Value = SafeVal(bt.doGet(21, 1500), 3300, 4200)
         dtemp = pbar_Battery.Value / 1000
         lbl_Voltage.Text = dtemp.ToString("0.00") & " V"
