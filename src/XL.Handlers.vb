@@ -306,10 +306,10 @@ Partial Public Class XL
     Public Sub doExit()
 
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' updateTO = 1 and a tick run at once send what is pending before the timer is disabled.
-        ' KillTheApp runs only after that.
+        ' What is pending is sent at once, before the timer is disabled. KillTheApp runs only after
+        ' that.
         updateTO = 1                            ' trigger updatetimer shutdown
-        updateTimer_Tick(Me, Nothing)       ' send any pending actions
+        DoUpdates()                         ' send any pending actions
         updateTimer.Enabled = False         ' prevent any more updates from being processed
 
         'set exit mode mode for card 
