@@ -306,10 +306,11 @@ Partial Public Class XL
     Public Sub doExit()
 
         Me.TopLevelControl.Cursor = Cursors.WaitCursor
-        ' What is pending is sent at once, before the timer is disabled. KillTheApp runs only after
-        ' that.
+        ' What is pending is sent at once, and the 2 second wait gives the timer time to finish
+        ' before it is disabled. KillTheApp runs only after that.
         updateTO = 1                            ' trigger updatetimer shutdown
         DoUpdates()                         ' send any pending actions
+        Wait(2000)                          ' wait for any pending actions to complete
         updateTimer.Enabled = False         ' prevent any more updates from being processed
 
         'set exit mode mode for card 
