@@ -82,13 +82,22 @@ Public Class HiBeamTests
             .Select(Function(m) Tuple.Create(TimeSpan.Parse(m.Groups(1).Value), m.Groups(2).Value)).ToList()
     End Function
 
-    ''' <summary>Asserts that the lines went out after the mark in this order; returns their times.</summary>
+    ''' <summary>
+    ''' Asserts that the lines went out after the mark in this order, waiting up to 10 s for each,
+    ''' as a line written without a reply can reach the stand-in's log later; returns their times.
+    ''' </summary>
     Private Function InOrder(ByVal mark As Integer, ParamArray lines As String()) As List(Of TimeSpan)
         Dim s = Sent(mark)
         Dim times As New List(Of TimeSpan)
         Dim i = -1
         For Each l In lines
-            i = s.FindIndex(i + 1, Function(x) x.Item2 = l)
+            Dim from = i + 1
+            For w = 0 To 40
+                i = s.FindIndex(from, Function(x) x.Item2 = l)
+                If i >= 0 OrElse w = 40 Then Exit For
+                utility_functions.Wait(250)
+                s = Sent(mark)
+            Next
             Assert.True(i >= 0, l & " not sent in order: " & String.Join(" / ", s.Select(Function(x) x.Item2)))
             times.Add(s(i).Item1)
         Next
