@@ -335,8 +335,7 @@ Public Class Accesspack
     End Function
 
     ''' <summary>
-    ''' Turns a unit serial into the date myDateSerial gives it: i + 1 days after 1 Jan 2000, one
-    ''' day less in leap years.
+    ''' Turns a unit serial into the date myDateSerial gives it: i days after 1 Jan 2000.
     ''' </summary>
     Function mySerialDate(ByVal i As Integer) As Date
         Dim d As New Date(2000, 1, 1)
@@ -638,13 +637,19 @@ Public Class Accesspack
             ' calcTokFlags builds.
             If (tokFlags And 128) Then 'id
                 cbIDRequired.Checked = True
+            Else
+                cbIDRequired.Checked = False
             End If
             If (tokFlags And 64) Then 'site
                 cbSiteRequired.Checked = True
+            Else
+                cbSiteRequired.Checked = False
             End If
 
             If (tokFlags And 32) Then 'class
                 cbClassRequired.Checked = True
+            Else
+                cbClassRequired.Checked = False
             End If
         End If
 

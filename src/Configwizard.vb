@@ -1259,10 +1259,11 @@ Public Class ConfigWizard
                 thisVer = CSng(fwv)
             End If
             'Compare the fw version in the file with the fwVer in the param'
-            If comments.Contains(fwVer) Then
+            ' A file without a second line, or a version that is not a number, is skipped.
+            If comments IsNot Nothing AndAlso myIsNumeric(fwVer) AndAlso comments.Contains(fwVer) Then
                 ' fwVer is a String compared with a Single, so it is converted to a number at run
-                ' time, and a non-numeric version string throws here. Example: a device reporting
-                ' 10.65 against a file whose first line is 10.7 returns True.
+                ' time. Example: a device reporting 10.65 against a file whose first line is 10.7
+                ' returns True.
                 If fwVer < thisVer Then
 
                     inFile.Close()

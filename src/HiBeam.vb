@@ -159,6 +159,7 @@ Public Class HiBeam
                 MsgBox("There was a problem getting an average value, the unit didn't respond.", MsgBoxStyle.Exclamation, "A problem")
                 ' A reading that never arrives ends the whole average with 0.
                 updatetimer.Enabled = True
+                TopLevelControl.Cursor = Cursors.Default
                 Return 0
             End If
             ts += v
@@ -236,6 +237,7 @@ Public Class HiBeam
                 ' non-numeric reply fails the Integer conversion and lands in the Catch.
                 z = bt.GetP("z", 1500)  ' make sure of this
             Catch
+                TopLevelControl.Cursor = Cursors.Default
                 MsgBox("Hmm, got a strange response from the HiBeam, try again and power cycle if the problem persists.", MsgBoxStyle.Exclamation, "That's odd")
                 Return False
             End Try

@@ -376,12 +376,13 @@ Public Class ManageFirmware
         If bt.ConnectedDevice <> "" Then
             bt.Hangup(False)
         End If
+        RemoveHandler ds30Loader.clsds30Events.ds30Event, AddressOf ds30LoaderEventHandler
     End Sub
 
     Private Sub ManageFirmware_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Animator.Enabled = True
         SentTimer.Enabled = False
-        ' Routes ds30 Loader progress events to this form's progress bar.
+        ' Routes ds30 Loader progress events to this form's progress bar until it closes.
         AddHandler ds30Loader.clsds30Events.ds30Event, AddressOf ds30LoaderEventHandler
 
     End Sub

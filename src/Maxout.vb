@@ -418,11 +418,11 @@ Partial Public Class Maxout
                 Wait(200)
 
                 ' cal is the raw count per unit of load. For example, average 52000, zero 2000 and
-                ' 2500 Kg give 20. Zero aborts the calibration; anything below 20 warns but is
-                ' still saved.
+                ' 2500 Kg give 20. Zero or below aborts the calibration; anything below 20 warns
+                ' but is still saved.
                 tcalf = CInt((lraw - myzero) / tcalf)
                 If tcalf < 20 Then
-                    If tcalf = 0 Then
+                    If tcalf <= 0 Then
                         Me.TopLevelControl.Cursor = Cursors.Default
                         MsgBox("Either you don't have enough load on the hook for this calibration or there is a problem with the load sensor", MsgBoxStyle.Exclamation)
                         Timer1.Enabled = True
@@ -566,7 +566,11 @@ Partial Public Class Maxout
             End If
             Wait(100)
             ' Limits are stored in tenths of a ton. For example, o6 = 105 shows as 10.5.
-            tbCombinedLimit.Text = Math.Round(CDbl(bt.GetP("o6", 1500)) / 10, 1).ToString
+            Try
+                tbCombinedLimit.Text = Math.Round(CDbl(bt.GetP("o6", 1500)) / 10, 1).ToString
+            Catch
+                tbCombinedLimit.Text = "---"
+            End Try
         Else
             cbSumming.Visible = False
             lcombined.Visible = False
@@ -647,7 +651,7 @@ Partial Public Class Maxout
         setslider(tbSensitivity, sens)
         Wait(100)
 
-        If CDbl(bt.GetP("w", 1500)) = 1 Then
+        If Val(bt.GetP("w", 1500)) = 1 Then
             cb_fault_invert.Checked = True
         Else
             cb_fault_invert.Checked = False

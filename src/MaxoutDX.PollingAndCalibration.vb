@@ -331,9 +331,9 @@ Partial Public Class MaxoutDX
             If cbInputType.SelectedIndex = 0 Then add2ul(10, 1)
             If cbInputType.SelectedIndex = 1 Then add2ul(10, 2)
             If cbInputType.SelectedIndex = 2 Then add2ul(10, 3)
-            ' Selections 3 and 4 both send code 7; pBaud is shown only for 3.
+            ' pBaud is shown only for selection 3.
             If cbInputType.SelectedIndex = 3 Then add2ul(10, 7)
-            If cbInputType.SelectedIndex = 4 Then add2ul(10, 7)
+            If cbInputType.SelectedIndex = 4 Then add2ul(10, 8)
             If cbInputType.SelectedIndex = 5 Then add2ul(10, 4)
             If cbInputType.SelectedIndex = 6 Then add2ul(10, 10)
             If cbInputType.SelectedIndex = 7 Then add2ul(10, 6)
@@ -494,6 +494,7 @@ Partial Public Class MaxoutDX
                 Exit Sub
             End If
             il = CInt(ws)
+            If il = 0 Then MsgBox("Calibration cancelled", MsgBoxStyle.Exclamation) : updateTimer.Enabled = True : Exit Sub
             Cursor = Cursors.WaitCursor
             Wait(100)
             Try

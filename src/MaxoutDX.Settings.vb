@@ -174,12 +174,11 @@ Partial Public Class MaxoutDX
         If temp = "4" Then cbInputType.SelectedIndex = 5
         If temp = "5" Then cbInputType.SelectedIndex = 8
         ' Only input type 6 enables the HoistNet group and disables load summing; every other
-        ' value, including 10 which selects the same list entry, disables the group and enables
-        ' summing.
+        ' value disables the group and enables summing.
         If temp = "6" Then cbInputType.SelectedIndex = 7 : gbHoistNet.Enabled = True : cbSum.Enabled = False Else gbHoistNet.Enabled = False : cbSum.Enabled = True
         If temp = "7" Then cbInputType.SelectedIndex = 3
         If temp = "8" Then cbInputType.SelectedIndex = 4
-        If temp = "10" Then cbInputType.SelectedIndex = 7
+        If temp = "10" Then cbInputType.SelectedIndex = 6
 
         pBaud.Visible = cbInputType.SelectedIndex = 3
 

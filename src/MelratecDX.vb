@@ -93,7 +93,7 @@ Public Class MelratecDX
             s = "1"
 
         End If
-        ' Unit input codes map to list positions: 1→0, 2→1, 3→2, 4→5, 5→8, 6→7, 7→3, 8→4, 10→7,
+        ' Unit input codes map to list positions: 1→0, 2→1, 3→2, 4→5, 5→8, 6→7, 7→3, 8→4, 10→6,
         ' 11→9. Any other code leaves the selection unchanged.
         If s = "1" Then ' # Overall Load Type
             Me.cbInputType.SelectedIndex = 0
@@ -131,7 +131,7 @@ Public Class MelratecDX
         End If
 
         If s = "10" Then
-            Me.cbInputType.SelectedIndex = 7
+            Me.cbInputType.SelectedIndex = 6
         End If
 
         If s = "11" Then
@@ -1223,6 +1223,7 @@ Public Class MelratecDX
 
                 Exit Sub
             End Try
+            If weight = 0 Then MsgBox("Calibration cancelled unrecognised load", MsgBoxStyle.Exclamation) : Me.updateTimer.Enabled = True : Exit Sub
             Me.Cursor = Cursors.WaitCursor
             Wait(100)
             Try
@@ -1287,8 +1288,8 @@ Public Class MelratecDX
                 add2ul(10, "7")
 
             End If
-            If cbInputType.SelectedIndex = 4 Then  '  Serial port input
-                add2ul(10, "7")
+            If cbInputType.SelectedIndex = 4 Then  '  Stahl CANBus
+                add2ul(10, "8")
 
             End If
 

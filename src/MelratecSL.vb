@@ -534,6 +534,7 @@ Public Class MelratecSL
         Try : ll = s
         Catch : MsgBox("Calibration cancelled unrecognised load", vbExclamation) : updateTimer.Enabled = True : Return
         End Try
+        If ll = 0 Then MsgBox("Calibration cancelled unrecognised load", vbExclamation) : updateTimer.Enabled = True : Return
         Cursor = Cursors.WaitCursor
         Wait(100)
         Try

@@ -169,15 +169,17 @@ Public Class SideWise
         image2bDrawnOn.Clear(Color.White)
 
         Try
-            image2bDrawnOn.DrawImage(New Bitmap(pbCompass.BackgroundImage), 0, 0)
+            Using background As New Bitmap(pbCompass.BackgroundImage)
+                image2bDrawnOn.DrawImage(background, 0, 0)
+            End Using
         Catch
             ' Without a background the previous image stays as it is.
             Exit Sub
         End Try
 
         ' Alpha 40 lets the compass show through the shading.
-        Dim allow As Color = Color.FromArgb(40, 0, 250, 0)
-        Dim nallow As Color = Color.FromArgb(40, 250, 0, 0)
+        Dim allow As New SolidBrush(Color.FromArgb(40, 0, 250, 0))
+        Dim nallow As New SolidBrush(Color.FromArgb(40, 250, 0, 0))
         ' Band width in pixels from the limit. With ewLimit 100 and width 429: (50/150)*409/2 =
         ' about 68 px at each side. A 150 limit gives no band.
         Dim limitx As Single = (((150 - ewLimit) / 150) * (pbCompass.Width - 20)) / 2
@@ -192,16 +194,16 @@ Public Class SideWise
             ' The left band turns red at positive EW tilt. This matches the bubble, which moves
             ' left as ewTilt rises.
             If ewTilt < ewLimit Then
-                image2bDrawnOn.FillRectangle(New SolidBrush(allow), 0, 0, limitx, pbCompass.Height)
+                image2bDrawnOn.FillRectangle(allow, 0, 0, limitx, pbCompass.Height)
 
             Else
-                image2bDrawnOn.FillRectangle(New SolidBrush(nallow), 0, 0, limitx, pbCompass.Height)
+                image2bDrawnOn.FillRectangle(nallow, 0, 0, limitx, pbCompass.Height)
             End If
             If ewTilt > 0 - ewLimit Then
-                image2bDrawnOn.FillRectangle(New SolidBrush(allow), (pbCompass.Width - limitx), 0, limitx, pbCompass.Height)
+                image2bDrawnOn.FillRectangle(allow, (pbCompass.Width - limitx), 0, limitx, pbCompass.Height)
 
             Else
-                image2bDrawnOn.FillRectangle(New SolidBrush(nallow), (pbCompass.Width - limitx), 0, limitx, pbCompass.Height)
+                image2bDrawnOn.FillRectangle(nallow, (pbCompass.Width - limitx), 0, limitx, pbCompass.Height)
             End If
             udEW.Visible = True
             ewlabel.Visible = True
@@ -213,14 +215,14 @@ Public Class SideWise
         If cb_NS_Enable.Checked = True Then
             ' The top band turns red at negative NS tilt, where the bubble sits above center.
             If nsTilt > 0 - nsLimit Then
-                image2bDrawnOn.FillRectangle(New SolidBrush(allow), 0, 0, pbCompass.Width, limity)
+                image2bDrawnOn.FillRectangle(allow, 0, 0, pbCompass.Width, limity)
             Else
-                image2bDrawnOn.FillRectangle(New SolidBrush(nallow), 0, 0, pbCompass.Width, limity)
+                image2bDrawnOn.FillRectangle(nallow, 0, 0, pbCompass.Width, limity)
             End If
             If nsTilt < nsLimit Then
-                image2bDrawnOn.FillRectangle(New SolidBrush(allow), 0, (pbCompass.Height - limity), pbCompass.Width, limity)
+                image2bDrawnOn.FillRectangle(allow, 0, (pbCompass.Height - limity), pbCompass.Width, limity)
             Else
-                image2bDrawnOn.FillRectangle(New SolidBrush(nallow), 0, (pbCompass.Height - limity), pbCompass.Width, limity)
+                image2bDrawnOn.FillRectangle(nallow, 0, (pbCompass.Height - limity), pbCompass.Width, limity)
             End If
             udNS.Visible = True
             nsLable.Visible = True
@@ -230,6 +232,8 @@ Public Class SideWise
         End If
 
         pbCompass.Image = Me.output
+        allow.Dispose()
+        nallow.Dispose()
         image2bDrawnOn.Dispose()
     End Sub
 

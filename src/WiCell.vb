@@ -233,8 +233,11 @@ Public Class WiCell
         pbar1.Value = 0
         pbar1.Visible = True
         Try
+            ' A failed reading comes back as 0 and ends the calibration.
             For i = 0 To 19
-                t = t + CInt(bt.doGetNum(ch))
+                z = CInt(bt.doGetNum(ch))
+                If z = 0 Then Throw New Exception("Error reading load")
+                t = t + z
                 pbar1.Value = i * 5
                 Wait(500)
 
@@ -257,6 +260,7 @@ Public Class WiCell
             updateTimer.Enabled = True
             Exit Sub
         End Try
+        If lbs = 0 Then Cursor = Cursors.Default : updateTimer.Enabled = True : Exit Sub
 
         z = t / 20
         ' s is counts per lb above zero. For example, z=15000, zero=5000 and 2000 lb give s=5.0.

@@ -147,8 +147,7 @@ Public Class Saber6
         Return Days - 1
     End Function
     ''' <summary>
-    ''' The date myDateSerial gives i: i + 1 days after 1 Jan 2000, one day less in leap years, e.g.
-    ''' 60 gives 1 Mar 2000.
+    ''' The date myDateSerial gives i: i days after 1 Jan 2000, e.g. 60 gives 1 Mar 2000.
     ''' </summary>
     Private Function mySerialDate(ByVal i As Integer) As DateTime
         Dim t As New DateTime(2000, 1, 1)

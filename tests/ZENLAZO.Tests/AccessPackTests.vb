@@ -243,8 +243,12 @@ Public Class AccessPackTests
         Dim mark = link.Log().Length
         Answering(Sub() Link2Fixture.CallByName2(f, "bPickLogger_Click", f, EventArgs.Empty), DialogResult.OK)
         Assert.Equal({"L", "L00:07:80:4A:04:01"}, Received(mark).Take(2))
+        ' The token flags are read again each time: 64 is the site token alone.
+        bt.SetP("=", "64")
         Answering(Sub() f.Populate(), DialogResult.No)
+        bt.SetP("=", "192")
         Assert.Equal("Bound to Melratec Mel1", f.tbWhichLogger.Text)
+        Assert.Equal({False, True, False}, {f.cbIDRequired.Checked, f.cbSiteRequired.Checked, f.cbClassRequired.Checked})
         mark = link.Log().Length
         Link2Fixture.CallByName2(f, "pbCheckit_Click", f, EventArgs.Empty)
         Assert.Contains("Run finished", MyProject.Forms.ConfigWizard.Rtb1.Text)

@@ -102,6 +102,8 @@ Public Class FirmwareTests
         Dim texts = Flash("Hoist-DX", "MelratecDX", "99.1", "24.0", Records(), False)
         Assert.Equal(HexText(Records()), Image("Hoist-DX"))
         Assert.Contains("You should power cycle the device", texts)
+        ' The closed dialog no longer listens to the loader.
+        Assert.Null(GetType(ds30Loader.clsds30Events).GetField("ds30EventEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
     End Sub
 
     <Fact>

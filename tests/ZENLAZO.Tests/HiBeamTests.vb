@@ -244,6 +244,13 @@ Public Class HiBeamTests
         m = Mark()
         Assert.Contains("enough load", Answering({"OK:5", "OK", "OK"}, Sub() Handler(f, "b_h1_cal_Click")))
         Assert.DoesNotContain(Sent(m), Function(x) x.Item2.StartsWith("C"))
+        ' So does a zero, which leaves the normal cursor, as does a zero reply that is not a number.
+        Assert.Contains("didn't respond", Answering({"OK"}, Sub() Handler(f, "b_h1_zero_Click")))
+        Assert.Equal(Cursors.Default, f.Cursor)
+        bt.SetP("Z", "x")
+        Assert.Contains("strange response", Answering({"OK:5", "OK"}, Sub() Handler(f, "b_h1_cal_Click")))
+        Assert.Equal(Cursors.Default, f.Cursor)
+        bt.SetP("Z", "300000")
         bt.SetP("R", "300000")
         m = Mark()
         utility_functions.Wait(2500)

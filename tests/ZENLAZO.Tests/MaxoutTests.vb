@@ -135,15 +135,44 @@ Public Class MaxoutTests
         ' Check it in remote (HoistNet) mode checks the binding.
         f.rbremote.Checked = True
         LogFor(mark, "] H3", 20)
-        Link2Fixture.CallByName2(f, "pbCheckit_Click", f, EventArgs.Empty)
+        ' A package file with one line is passed over.
+        Dim package = IO.Path.Combine(Application.StartupPath, "firmware", "maxout", "one-line.fmx")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(package))
+        IO.File.WriteAllText(package, "9.9")
+        Try
+            Link2Fixture.CallByName2(f, "pbCheckit_Click", f, EventArgs.Empty)
+        Finally
+            IO.File.Delete(package)
+        End Try
         Assert.Contains("Checking HoistNet Settings", MyProject.Forms.ConfigWizard.Rtb1.Text)
         Assert.Contains("You have not assigned a unique name", MyProject.Forms.ConfigWizard.Rtb1.Text)
         Assert.Contains("Run finished", MyProject.Forms.ConfigWizard.Rtb1.Text)
         MyProject.Forms.ConfigWizard.Close()
+        bt.SetP("W", "x")
+        bt.SetP("O6", "x")
+        bt.SetP("R", "1000")
         mark = link.Log().Length
         f.Close()
         Assert.Contains("] ~~", link.Log().Substring(mark))
         Assert.Equal("", AppActiveForm)
+
+        ' Unreadable w and o6 replies still load the form; a reading below the zero gives no
+        ' calibration.
+        link.Open("Runway")
+        f = MyProject.Forms.Maxout
+        Try
+            Assert.Equal({"---", "True", "False"}, {f.tbCombinedLimit.Text, CStr(f.tc.Enabled), CStr(f.cb_fault_invert.Checked)})
+            mark = link.Log().Length
+            Answer("=5|OK", "OK")
+            Link2Fixture.CallByName2(f, "bcal_Click", f, EventArgs.Empty)
+            Assert.StartsWith("Either you don't have enough load", seen.Last())
+            Assert.DoesNotContain("] C", link.Log().Substring(mark))
+        Finally
+            bt.SetP("W", "1")
+            bt.SetP("O6", "250")
+            bt.SetP("R", "1100000")
+            f.Close()
+        End Try
     End Sub
 
     <Fact>
@@ -215,6 +244,20 @@ Public Class MaxoutTests
         Assert.Contains("] SET 15 3065322" & vbLf, log)
         Assert.Contains("] SET 14 919.5967" & vbLf, log)
         Assert.Equal("ControlPro/NovaMaster setup complete", seen.Last())
+        ' Nothing on the hook calibrates nothing.
+        mark = link.Log().Length
+        Answer("Yes", "=0|OK", "OK")
+        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
+        Assert.DoesNotContain("] SET 14 ", link.Log().Substring(mark))
+        Assert.True(f.updateTimer.Enabled)
+        ' Stahl CANBus is unit code 8, and code 10 is X-Scale.
+        f.cbInputType.SelectedIndex = 4
+        Assert.Contains("] SET 10 8" & vbLf, LogFor(mark, "SET 10 8"))
+        bt.doSet(10, "10")
+        f.Populate()
+        Assert.Equal("X-Scale", f.cbInputType.Text)
+        bt.doSet(10, "3")
+        f.Populate()
 
         mark = link.Log().Length
         Answer("=Mel1|pbBind")
@@ -283,6 +326,19 @@ Public Class MaxoutTests
         For Each l In {"14 250.000", "15 450000", "15 3065322", "14 919.5967"}
             Assert.Contains("] SET " & l & vbLf, log)
         Next
+        ' Nothing on the hook calibrates nothing.
+        mark = link.Log().Length
+        Answer("Yes", "=0|OK", "OK")
+        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
+        Assert.DoesNotContain("] SET 14 ", link.Log().Substring(mark))
+        Assert.True(f.updateTimer.Enabled)
+        ' Stahl CANBus is unit code 8, and code 10 is X-Scale.
+        f.cbInputType.SelectedIndex = 4
+        Assert.Contains("] SET 10 8" & vbLf, LogFor(mark, "SET 10 8"))
+        bt.doSet(10, "10")
+        f.Populate()
+        Assert.Equal("X-Scale", f.cbInputType.Text)
+        bt.doSet(10, "3")
         f.Close()
     End Sub
 
@@ -364,6 +420,12 @@ Public Class MaxoutTests
         For Each l In {"15 350000", "142 150.000", "162 3900"}
             Assert.Contains("] SET " & l & vbLf, log)
         Next
+        ' Nothing on the hook calibrates nothing.
+        mark = link.Log().Length
+        Answer("Yes", "=0|OK", "OK")
+        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
+        Assert.Equal("Calibration cancelled unrecognised load", seen.Last())
+        Assert.DoesNotContain("] SET 14", link.Log().Substring(mark))
         bt.doSet(34, "0")
 
         Answer("=1|OK", "OK")
@@ -414,6 +476,14 @@ Public Class MaxoutTests
         Answer("=1000|OK")
         Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
         Assert.Equal({"270000,250.000", "520000,250.000"}, CalPoints(f))
+        ' Nothing on the hook, or a reading that fails, adds no point.
+        Answer("=0|OK")
+        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
+        bt.doSet(13, "*")
+        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
+        Assert.Equal("error:Error reading load", seen.Last())
+        Assert.Equal({"270000,250.000", "520000,250.000"}, CalPoints(f))
+        bt.doSet(13, "270000")
         For i = 0 To 9
             bt.doSet(210 + i, CStr(100000 + 10000 * i))
         Next
