@@ -72,6 +72,22 @@ Public Class MaxoutTests
         Return f.tbCals.Lines.Skip(1).TakeWhile(Function(l) l.Contains(",") AndAlso Not l.Contains("-0,")).Select(Function(l) l.Substring(l.IndexOf("-") + 1)).ToList()
     End Function
 
+    ''' <summary>MelratecDX and MaxOutDX alike: nothing on the hook calibrates nothing, list entry 4
+    ''' (Stahl CANBus) is unit code 8, and unit code 10 reads back as X-Scale. Leaves code 3.</summary>
+    Private Sub ZeroLoadAndInputCodes(ByVal f As Form, ByVal inputType As ComboBox, ByVal updateTimer As Timer, ByVal populate As Action)
+        Dim mark = link.Log().Length
+        Answer("Yes", "=0|OK", "OK")
+        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
+        Assert.DoesNotContain("] SET 14 ", link.Log().Substring(mark))
+        Assert.True(updateTimer.Enabled)
+        inputType.SelectedIndex = 4
+        Assert.Contains("] SET 10 8" & vbLf, LogFor(mark, "SET 10 8"))
+        bt.doSet(10, "10")
+        populate()
+        Assert.Equal("X-Scale", inputType.Text)
+        bt.doSet(10, "3")
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogs.Dispose()
     End Sub
@@ -244,19 +260,7 @@ Public Class MaxoutTests
         Assert.Contains("] SET 15 3065322" & vbLf, log)
         Assert.Contains("] SET 14 919.5967" & vbLf, log)
         Assert.Equal("ControlPro/NovaMaster setup complete", seen.Last())
-        ' Nothing on the hook calibrates nothing.
-        mark = link.Log().Length
-        Answer("Yes", "=0|OK", "OK")
-        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
-        Assert.DoesNotContain("] SET 14 ", link.Log().Substring(mark))
-        Assert.True(f.updateTimer.Enabled)
-        ' Stahl CANBus is unit code 8, and code 10 is X-Scale.
-        f.cbInputType.SelectedIndex = 4
-        Assert.Contains("] SET 10 8" & vbLf, LogFor(mark, "SET 10 8"))
-        bt.doSet(10, "10")
-        f.Populate()
-        Assert.Equal("X-Scale", f.cbInputType.Text)
-        bt.doSet(10, "3")
+        ZeroLoadAndInputCodes(f, f.cbInputType, f.updateTimer, AddressOf f.Populate)
         f.Populate()
 
         mark = link.Log().Length
@@ -326,19 +330,7 @@ Public Class MaxoutTests
         For Each l In {"14 250.000", "15 450000", "15 3065322", "14 919.5967"}
             Assert.Contains("] SET " & l & vbLf, log)
         Next
-        ' Nothing on the hook calibrates nothing.
-        mark = link.Log().Length
-        Answer("Yes", "=0|OK", "OK")
-        Link2Fixture.CallByName2(f, "b_Cal_Click", f, EventArgs.Empty)
-        Assert.DoesNotContain("] SET 14 ", link.Log().Substring(mark))
-        Assert.True(f.updateTimer.Enabled)
-        ' Stahl CANBus is unit code 8, and code 10 is X-Scale.
-        f.cbInputType.SelectedIndex = 4
-        Assert.Contains("] SET 10 8" & vbLf, LogFor(mark, "SET 10 8"))
-        bt.doSet(10, "10")
-        f.Populate()
-        Assert.Equal("X-Scale", f.cbInputType.Text)
-        bt.doSet(10, "3")
+        ZeroLoadAndInputCodes(f, f.cbInputType, f.updateTimer, AddressOf f.Populate)
         f.Close()
     End Sub
 
